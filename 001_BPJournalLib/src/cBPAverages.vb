@@ -781,7 +781,7 @@ Public Class cBPAverages
     Public Function LowStressPulseAvg(ByVal Id As Integer) As Double
         Dim allEvents = (From events In XDocument.Load(Application.StartupPath & AppConfig.BPReadingsConnection).Descendants("{urn:BPJ:Readings}Reading") _
                              Where events.<ID>.Value = Id _
-                            AndAlso events.<Notes>.Value.Contains("Low Stress") _
+                            AndAlso events.<Notes>.Value = "Low Stress" _
                              Select CInt(events.<Pulse>.Value)).Sum()
 
         Dim allEventsCount = (From events In XDocument.Load(Application.StartupPath & AppConfig.BPReadingsConnection).Descendants("{urn:BPJ:Readings}Reading") _

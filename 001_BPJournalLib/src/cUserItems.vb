@@ -306,17 +306,16 @@ Public Class cUserItems
             ValidateNewName()
             Dim data As XElement = XElement.Load(Application.StartupPath & AppConfig.UsersConnection)
             ' NewUserID runs while this literal is built and reads the file on its own, so the new
-            ' user is not yet counted. Target fields are left empty here; SaveUserTargets must
-            ' fill them before LoadUserTargets can convert them to Integer.
+            ' user is not yet counted. Targets start at 0 until SaveUserTargets fills them.
             Dim insDoc = <BPJUsers xmlns="urn:BPJ:Users">
                              <User>
                                  <ID><%= NewUserID() %></ID>
                                  <Name><%= mName %></Name>
-                                 <TargetSys></TargetSys>
-                                 <TargetDia></TargetDia>
-                                 <TargetHR></TargetHR>
-                                 <UrgentSys></UrgentSys>
-                                 <UrgentDia></UrgentDia>
+                                 <TargetSys>0</TargetSys>
+                                 <TargetDia>0</TargetDia>
+                                 <TargetHR>0</TargetHR>
+                                 <UrgentSys>0</UrgentSys>
+                                 <UrgentDia>0</UrgentDia>
                                  <PhysNumber></PhysNumber>
                                  <CountryLanguage><%= mCountryLanguage %></CountryLanguage>
                              </User>
@@ -606,8 +605,7 @@ Public Class cUserItems
     End Function
 
     ''' <summary>
-    ''' Throws if the matching user's targets are still empty, as after SaveNewUser. With no match
-    ''' the fields keep their old values; with several matches the last one wins.
+    ''' With no match the fields keep their old values; with several matches the last one wins.
     ''' </summary>
     Public Sub LoadUserTargets(ByVal Id As Integer)
         Dim xmlData As XDocument = XDocument.Load(Application.StartupPath & AppConfig.UsersConnection)

@@ -168,13 +168,11 @@ Partial Class BPReadings
         Me.tslSearchDate.Name = "tslSearchDate"
         Me.tslSearchDate.Size = New System.Drawing.Size(66, 22)
         Me.tslSearchDate.Text = "Search Date"
-        Me.tslSearchDate.Visible = False
         '
         'ToolStripSeparator1
         '
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
         Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 25)
-        Me.ToolStripSeparator1.Visible = False
         '
         'tslShowAll
         '
@@ -182,7 +180,6 @@ Partial Class BPReadings
         Me.tslShowAll.Name = "tslShowAll"
         Me.tslShowAll.Size = New System.Drawing.Size(18, 22)
         Me.tslShowAll.Text = "All"
-        Me.tslShowAll.Visible = False
         '
         'ToolStripSeparator7
         '

@@ -66,8 +66,7 @@ Public Class BPTargets
 
     End Sub
     ''' <summary>
-    ''' Returns NewUserId only once after a new user is created, then clears IsNewUser so later
-    ''' saves use BPJMain.mUserId.
+    ''' Returns NewUserId for the panel of a new user, and BPJMain.mUserId otherwise.
     ''' </summary>
     Private Function FetchId() As Integer
         Dim S As Boolean = 1
@@ -77,7 +76,6 @@ Public Class BPTargets
                 Id = BPJMain.mUserId
             Case S
                 Id = NewUserId
-                IsNewUser = 0
         End Select
         Return Id
     End Function
