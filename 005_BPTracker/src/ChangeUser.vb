@@ -82,9 +82,9 @@ Public Class ChangeUser
 
         Dim uSets As New cUserItems
 
-        ' For a picked name, a mismatch opens the country dialog instead of loading the person. OK
-        ' must be pressed again afterwards.
-        If Not lstUsers.SelectedItem = Nothing AndAlso System.Threading.Thread.CurrentThread.CurrentCulture.Name <> uSets.GetCountryLang(Me.UserId) Then
+        ' A mismatch opens the country dialog instead of loading the person. OK must be pressed
+        ' again afterwards.
+        If System.Threading.Thread.CurrentThread.CurrentCulture.Name <> uSets.GetCountryLang(Me.UserId) Then
             Dim oCountry As New CountryRegion
 
             Dim crrShortCountry As String = System.Threading.Thread.CurrentThread.CurrentCulture.EnglishName

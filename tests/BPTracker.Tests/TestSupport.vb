@@ -41,6 +41,20 @@ Public Module TestSupport
     End Sub
 
     ''' <summary>
+    ''' Adds a user with targets 120/80, heart rate 70, urgent 180/110.
+    ''' </summary>
+    Public Sub AddUser(ByVal Name As String, ByVal Country As String)
+        Dim data As XElement = XElement.Load(UsersFile())
+        Dim ns As XNamespace = "urn:BPJ:Users"
+        data.Add(New XElement(ns + "User",
+            New XElement(ns + "ID", data.Descendants(ns + "User").Count + 1), New XElement(ns + "Name", Name),
+            New XElement(ns + "TargetSys", 120), New XElement(ns + "TargetDia", 80), New XElement(ns + "TargetHR", 70),
+            New XElement(ns + "UrgentSys", 180), New XElement(ns + "UrgentDia", 110), New XElement(ns + "PhysNumber", "555-0100"),
+            New XElement(ns + "CountryLanguage", Country)))
+        data.Save(UsersFile())
+    End Sub
+
+    ''' <summary>
     ''' Adds a reading in the form SaveUserBPReading writes, dated DaysAgo days back.
     ''' </summary>
     Public Sub AddReading(ByVal Id As Integer, ByVal DaysAgo As Integer, ByVal TOD As String, ByVal Sys As Integer, ByVal Dia As Integer, ByVal Pulse As Integer, ByVal Arm As String, ByVal Notes As String)

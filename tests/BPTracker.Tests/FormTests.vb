@@ -1,0 +1,328 @@
+Imports System.Globalization
+Imports System.Windows.Forms.DataVisualization.Charting
+Imports BPJournalLib
+Imports BPTracker
+
+''' <summary>
+''' Drives the program as it joins its forms: the main form is shown, and the other forms' panels
+''' are clicked in its panes.
+''' </summary>
+Public Class FormTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Property Forms() As Global.BPTracker.My.MyProject.MyForms
+        Get
+            Return Global.BPTracker.My.MyProject.Forms
+        End Get
+    End Property
+
+    Private Function Start() As BPJMain
+        With Forms
+            .BPJMain.Show()
+            Application.DoEvents()
+            Return .BPJMain
+        End With
+    End Function
+
+    ''' <summary>
+    ''' Mono cannot finalize a tool strip's combo box when the domain unloads: the forms are
+    ''' disposed here, on the thread that made them.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        With Forms
+            .BPJMain = Nothing
+            .ChangeUser = Nothing
+            .BPReadings = Nothing
+            .BPNote = Nothing
+            .BPNewUser = Nothing
+            .About = Nothing
+        End With
+    End Sub
+
+    Private Shared Sub Choose(ByVal Name As String)
+        Forms.ChangeUser.lstUsers.SelectedIndex = Forms.ChangeUser.lstUsers.FindStringExact(Name)
+        Forms.ChangeUser.btnOK.PerformClick()
+    End Sub
+
+    Private Shared Function InPane(Of T As Control)(ByVal Name As String) As T
+        Return CType(Forms.BPJMain.SplitContainer2.Panel1.Controls.Find(Name, True).First, T)
+    End Function
+
+    ''' <summary>
+    ''' Clicks a button as a user does after typing: the fields give up focus first, and their
+    ''' bindings take the typed values.
+    ''' </summary>
+    Private Shared Sub ClickAfterTyping(ByVal Button As Button)
+        Button.FindForm().ValidateChildren()
+        Button.PerformClick()
+    End Sub
+
+    Private Shared Sub Raise(ByVal Target As Object, ByVal Handler As String)
+        Target.GetType.GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Target, Nothing})
+    End Sub
+
+    <Fact>
+    Public Sub WithNoUsersTheNewUserIsSavedThenGivenTargets()
+        ResetJournal()
+        Using w As New DialogWatcher
+            Dim main As BPJMain = Start()
+            InPane(Of Button)("btnSave").PerformClick()
+            Assert.Equal(0, New cUserItems().UsersCount)
+
+            InPane(Of TextBox)("txtName").Text = "Ann"
+            InPane(Of Button)("btnSave").PerformClick()
+            Assert.Equal("en-US", New cUserItems().GetCountryLang(1))
+            Assert.Equal("Skip", InPane(Of Button)("btnCancel").Text)
+            Assert.False(main.GroupControl1.Enabled)
+
+            InPane(Of TextBox)("txtSystolic").Text = "120"
+            InPane(Of TextBox)("txtDiastolic").Text = "80"
+            ClickAfterTyping(InPane(Of Button)("btnSave"))
+            InPane(Of TextBox)("txtTargetHR").Text = "70"
+            ClickAfterTyping(InPane(Of Button)("btnSave"))
+            Dim targets As New cUserItems
+            targets.LoadUserTargets(1)
+            Assert.Equal("120/80 70", targets.TargetSys & "/" & targets.TargetDia & " " & targets.TargetHR)
+            Assert.Equal("New User Message...: A name must be filled in. New user not saved.", w.Messages(0))
+            Assert.Equal("BP Targets Message...: Could not update Targets. Enter in a target Heart Rate.", w.Messages(1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WithUsersAPickedUserIsLoadedAfterTheCountryCheck()
+        ResetJournal()
+        AddUser("Ann", "en-US")
+        AddUser("Bob", "fr-FR")
+        AddReading(1, 0, "Morning", 130, 85, 70, "Left", "Low Stress")
+        Using w As New DialogWatcher
+            Dim main As BPJMain = Start()
+            Assert.Equal("Users", Forms.ChangeUser.GroupControl1.Text)
+            Assert.False(Forms.ChangeUser.btnCancel.Enabled)
+            Assert.False(main.GroupControl4.Enabled)
+            Assert.Equal("Hello!", main.tslUserName.Text)
+
+            Choose("Bob")
+            Choose("Ann")
+
+            Assert.EndsWith("! Ann", main.tslUserName.Text)
+            Assert.Equal("130/85 120/80 555-0100", main.lblSevenDays.Text & " " & main.lblTargetBP.Text & " " & main.lblPhysicianPhone.Text)
+            Assert.True(main.GroupControl4.Enabled)
+            Assert.Same(Forms.BPNote.Panel1, main.SplitContainer2.Panel1.Controls(0))
+            Assert.Equal(2, w.Messages.Count)
+            Assert.StartsWith("Country Message!: Country: (United States)", w.Messages(0))
+            Assert.StartsWith("Country/Region", w.Messages(1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CountryDialogSavesThePickedCulture()
+        ResetJournal()
+        AddUser("Ann", "fr-FR")
+        Using w As New DialogWatcher
+            Dim dialog As New CountryRegion With {.UserId = 1}
+            dialog.Show()
+            dialog.lstCountries.SelectedItem = CultureInfo.GetCultureInfo("de-DE")
+            dialog.btnOK.PerformClick()
+            Assert.Equal("de-DE", New cUserItems().GetCountryLang(1))
+            Assert.Equal("Country Saved...: Country is now updated.", w.Messages.Single)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TargetsAreCheckedThenShownOnTheMainForm()
+        ResetJournal()
+        AddUser("Ann", "en-US")
+        Using w As New DialogWatcher
+            Dim main As BPJMain = Start()
+            Choose("Ann")
+            Raise(main, "LinkTargets_LinkClicked")
+            InPane(Of TextBox)("txtSystolic").Text = "0"
+            ClickAfterTyping(InPane(Of Button)("btnSave"))
+            InPane(Of TextBox)("txtSystolic").Text = "125"
+            InPane(Of TextBox)("txtPhyPhone").Text = "555-0199"
+            ClickAfterTyping(InPane(Of Button)("btnSave"))
+
+            Assert.Equal("125/80 555-0199", main.lblTargetBP.Text & " " & main.lblPhysicianPhone.Text)
+            Assert.Equal({"BP Targets Message...: Could not update Targets. Enter in a target Systolic.", "BP Targets Message: Blood Pressure Targets Saved."}, w.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EnteredReadingIsSavedListedChartedAndAveraged()
+        ResetJournal()
+        AddUser("Ann", "en-US")
+        Using w As New DialogWatcher
+            Dim main As BPJMain = Start()
+            Choose("Ann")
+            With Forms.BPNote
+                .btnSave.PerformClick()
+                .ComboBox1.Text = "150"
+                .ComboBox2.Text = "95"
+                .ComboBox3.Text = "80"
+                .ComboBox4.Text = "High Stress"
+                .rdRight.Checked = True
+                ClickAfterTyping(.btnSave)
+                Assert.Equal(1, .BPChart.Series(0).Points.Count)
+            End With
+
+            Dim saved As cUserItems = New cUserItems().LoadAllBPReadings(1).Single
+            Assert.Equal("High 150/95 Right High Stress", saved.Risk & " " & saved.Systolic & "/" & saved.Diastolic & " " & saved.Arm & " " & saved.Notes)
+            Assert.Equal(1, Forms.BPReadings.lvReadings.Items.Count)
+            Assert.Equal("150/95 Red Hypertension Red", main.lblSevenDays.Text & " " & main.lblSevenDays.ForeColor.Name & " " & main.lblBPStatus.Text & " " & main.lblBPStatus.ForeColor.Name)
+            Assert.Equal("150/95 0/0 150/95 80", main.lblRightArm.Text & " " & main.lblLeftArm.Text & " " & main.lblHighStress.Text & " " & main.lblHighStressPulse.Text)
+            Assert.StartsWith("BP Reading Message...: A Systolic reading must be filled in.", w.Messages.Single)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PastReadingIsCheckedThenSaved()
+        ResetJournal()
+        AddUser("Ann", "en-US")
+        Using w As New DialogWatcher
+            Dim main As BPJMain = Start()
+            Choose("Ann")
+            Using manual As New ManualBPNote
+                manual.Show()
+                manual.dtDate.Value = Today.AddYears(-1)
+                manual.dtTime.Value = Today.AddHours(9.5)
+                manual.ComboBox1.Text = "118"
+                manual.ComboBox2.Text = "76"
+                manual.ComboBox3.Text = "64"
+                manual.ComboBox4.Text = "Left"
+                manual.ComboBox5.Text = "Low Stress"
+                ClickAfterTyping(manual.btnAdd)
+                manual.dtDate.Value = Today
+                ClickAfterTyping(manual.btnAdd)
+
+                Dim saved As cUserItems = New cUserItems().LoadAllBPReadings(1).Single
+                Assert.Equal(Today, saved.xDate)
+                Assert.Equal("Morning (9:30 AM) 118/76", saved.TimeOfDay & " " & saved.Systolic & "/" & saved.Diastolic)
+                Assert.Equal("118/76", main.lblAllMornings.Text)
+                Assert.Equal(2, w.Messages.Count)
+                Assert.Contains("Must select the current year's date.", w.Messages(0))
+                Assert.Equal("BP Saved: BP reading saved.", w.Messages(1))
+            End Using
+        End Using
+    End Sub
+
+    Private Shared Sub FiveReadings()
+        ResetJournal()
+        AddUser("Ann", "en-US")
+        For Each days As Integer In {0, 10, 25, 60, 150}
+            AddReading(1, days, "Morning", 120, 80, 60, "Left", "")
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub RangesListTheirReadingsAndChartThem()
+        FiveReadings()
+        Using w As New DialogWatcher
+            Start()
+            Choose("Ann")
+            Dim shown As New List(Of String)
+            With Forms.BPReadings
+                For Each range As ToolStripItem In {.tsbOneWk, .tsbTwoWks, .tsbThreeWks, .tsbOneMonth, .tsbThreeMonths, .tsbSixMonths, .tslShowAll}
+                    range.PerformClick()
+                    shown.Add(Forms.BPJMain.tslDescription.Text)
+                Next
+                .ToolStripComboBox1.SelectedIndex = Today.Month - 1
+            End With
+            Dim thisMonth As Integer = {0, 10, 25, 60, 150}.Count(Function(d) Today.AddDays(-d).Month = Today.Month AndAlso Today.AddDays(-d).Year = Today.Year)
+            Assert.Equal(thisMonth, Forms.BPReadings.lvReadings.Items.Count)
+            Assert.Equal(thisMonth, InPane(Of Chart)("BPChart").Series(0).Points.Count)
+            Assert.Equal({"1 BP Readings from one week ago.", "2 BP Readings from two weeks ago.", "2 BP Readings from three weeks ago.",
+                          "3 BP Readings from four weeks ago.", "4 BP Readings from three months ago.", "5 BP Readings from six months ago.",
+                          "5 BP Readings for all months and years."}, shown)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SearchChecksItsDatesThenListsAndChartsThem()
+        FiveReadings()
+        Using w As New DialogWatcher
+            Start()
+            Choose("Ann")
+            Forms.BPReadings.tslSearchDate.PerformClick()
+            Dim search = Sub(first As Date, last As Date)
+                             InPane(Of DateTimePicker)("dtpStartDate").Value = first
+                             InPane(Of DateTimePicker)("dtpEndDate").Value = last
+                             InPane(Of Button)("btnSearch").PerformClick()
+                         End Sub
+            search(Today, Today.AddDays(-1))
+            search(Today.AddYears(-4), Today)
+            search(Today.AddDays(-30), Today)
+
+            Assert.Equal(3, Forms.BPReadings.lvReadings.Items.Count)
+            Assert.Equal(3, InPane(Of Chart)("BPChart").Series(1).Points.Count)
+            Assert.Equal(2, w.Messages.Count)
+            Assert.StartsWith("Date Message...: Invalid dates.", w.Messages(0))
+            Assert.StartsWith("Date Message...: Dates cannot be more than three years apart.", w.Messages(1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SelectedReadingIsDeletedOnceConfirmed()
+        ResetJournal()
+        AddUser("Ann", "en-US")
+        AddReading(1, 0, "Morning", 120, 80, 60, "Left", "")
+        AddReading(1, 1, "Morning", 140, 90, 70, "Left", "")
+        Using w As New DialogWatcher
+            Dim main As BPJMain = Start()
+            Choose("Ann")
+            With Forms.BPReadings
+                .tslShowAll.PerformClick()
+                .tsbDelete.PerformClick()
+                .lvReadings.Items(0).Selected = True
+                .tsbDelete.PerformClick()
+                Assert.Equal(1, .lvReadings.Items.Count)
+            End With
+            Assert.Equal(140, New cUserItems().LoadAllBPReadings(1).Single.Systolic)
+            Assert.Equal("140/90", main.lblAllReadings.Text)
+            Assert.Equal({"Message...: Select a blood pressure reading to remove.", "Delete Blood Pressure Reading?: Permantely delete selected reading?"}, w.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReportPreviewShowsTheUserAndTheListedReadings()
+        FiveReadings()
+        Dim shown As String = ""
+        Using w As New DialogWatcher(Sub(f)
+                                         Dim report As BPJReport = f.Controls.OfType(Of BPJReport).Single
+                                         shown = CType(report.BPStudyAvgsBindingSrc(0), ReportOptions).Name & " " & report.BPReadingsBindingSrc.Count & " " & report.Chart1.Series(0).Points.Count
+                                     End Sub)
+            Dim main As BPJMain = Start()
+            Choose("Ann")
+            Forms.BPReadings.tsbOneMonth.PerformClick()
+            main.PreviewPrintBPReportToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal("Ann 3 3", shown)
+    End Sub
+
+    <Fact>
+    Public Sub ReadingsPaneCollapsesAndViewMenuPicksTheTab()
+        ResetJournal()
+        AddUser("Ann", "en-US")
+        Dim main As BPJMain = Start()
+        Choose("Ann")
+        main.tsbExpandBPReadings.PerformClick()
+        Assert.True(main.SplitContainer2.Panel1Collapsed)
+        main.tsbExpandBPReadings.PerformClick()
+        Assert.False(main.SplitContainer2.Panel1Collapsed)
+        main.GraphMenuItem.PerformClick()
+        Assert.Equal(1, Forms.BPNote.TabControl1.SelectedIndex)
+        main.EnterBPReadingToolStripMenuItem.PerformClick()
+        Assert.Equal(0, Forms.BPNote.TabControl1.SelectedIndex)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheProgramsTitle()
+        ResetJournal()
+        AddUser("Ann", "en-US")
+        Dim title As String = ""
+        Using w As New DialogWatcher(Sub(f) title = f.Text & ": " & CType(f, About).lblTitle.Text)
+            Start().AboutToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal("About: Blood Pressure RT", title)
+    End Sub
+
+End Class
