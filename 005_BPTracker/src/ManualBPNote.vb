@@ -12,6 +12,8 @@ Public Class ManualBPNote
     Private Sub AddBPReading()
 
         mUser.Name = BPJMain.mUserName
+        ' The time shown is taken even when its picker was never touched, or none would be saved.
+        mUser.Time = dtTime.Text
 
         ' Push pending edits from the bound controls into mUser first, or a value still being
         ' typed may be missed by the save.

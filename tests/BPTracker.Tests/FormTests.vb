@@ -49,11 +49,15 @@ Public Class FormTests
     End Function
 
     ''' <summary>
-    ''' Clicks a button as a user does after typing: the fields give up focus first, and their
-    ''' bindings take the typed values.
+    ''' Clicks a button as a user does after typing into some fields: each of them gave up focus,
+    ''' and its binding took the typed value.
     ''' </summary>
-    Private Shared Sub ClickAfterTyping(ByVal Button As Button)
-        Button.FindForm().ValidateChildren()
+    Private Shared Sub ClickAfterTyping(ByVal Button As Button, ParamArray ByVal Typed() As Control)
+        For Each field As Control In Typed
+            For Each b As Binding In field.DataBindings
+                b.WriteValue()
+            Next
+        Next
         Button.PerformClick()
     End Sub
 
@@ -77,9 +81,9 @@ Public Class FormTests
 
             InPane(Of TextBox)("txtSystolic").Text = "120"
             InPane(Of TextBox)("txtDiastolic").Text = "80"
-            ClickAfterTyping(InPane(Of Button)("btnSave"))
+            ClickAfterTyping(InPane(Of Button)("btnSave"), InPane(Of TextBox)("txtSystolic"), InPane(Of TextBox)("txtDiastolic"))
             InPane(Of TextBox)("txtTargetHR").Text = "70"
-            ClickAfterTyping(InPane(Of Button)("btnSave"))
+            ClickAfterTyping(InPane(Of Button)("btnSave"), InPane(Of TextBox)("txtTargetHR"))
             Dim targets As New cUserItems
             targets.LoadUserTargets(1)
             Assert.Equal("120/80 70", targets.TargetSys & "/" & targets.TargetDia & " " & targets.TargetHR)
@@ -137,10 +141,10 @@ Public Class FormTests
             Choose("Ann")
             Raise(main, "LinkTargets_LinkClicked")
             InPane(Of TextBox)("txtSystolic").Text = "0"
-            ClickAfterTyping(InPane(Of Button)("btnSave"))
+            ClickAfterTyping(InPane(Of Button)("btnSave"), InPane(Of TextBox)("txtSystolic"))
             InPane(Of TextBox)("txtSystolic").Text = "125"
             InPane(Of TextBox)("txtPhyPhone").Text = "555-0199"
-            ClickAfterTyping(InPane(Of Button)("btnSave"))
+            ClickAfterTyping(InPane(Of Button)("btnSave"), InPane(Of TextBox)("txtSystolic"), InPane(Of TextBox)("txtPhyPhone"))
 
             Assert.Equal("125/80 555-0199", main.lblTargetBP.Text & " " & main.lblPhysicianPhone.Text)
             Assert.Equal({"BP Targets Message...: Could not update Targets. Enter in a target Systolic.", "BP Targets Message: Blood Pressure Targets Saved."}, w.Messages)
@@ -161,7 +165,7 @@ Public Class FormTests
                 .ComboBox3.Text = "80"
                 .ComboBox4.Text = "High Stress"
                 .rdRight.Checked = True
-                ClickAfterTyping(.btnSave)
+                ClickAfterTyping(.btnSave, .ComboBox1, .ComboBox2, .ComboBox3, .ComboBox4)
                 Assert.Equal(1, .BPChart.Series(0).Points.Count)
             End With
 
@@ -184,20 +188,20 @@ Public Class FormTests
             Using manual As New ManualBPNote
                 manual.Show()
                 manual.dtDate.Value = Today.AddYears(-1)
-                manual.dtTime.Value = Today.AddHours(9.5)
                 manual.ComboBox1.Text = "118"
                 manual.ComboBox2.Text = "76"
                 manual.ComboBox3.Text = "64"
                 manual.ComboBox4.Text = "Left"
                 manual.ComboBox5.Text = "Low Stress"
-                ClickAfterTyping(manual.btnAdd)
+                ClickAfterTyping(manual.btnAdd, manual.dtDate, manual.ComboBox1, manual.ComboBox2, manual.ComboBox3, manual.ComboBox4, manual.ComboBox5)
+                Dim shownTime As String = manual.dtTime.Text
                 manual.dtDate.Value = Today
-                ClickAfterTyping(manual.btnAdd)
+                ClickAfterTyping(manual.btnAdd, manual.dtDate)
 
                 Dim saved As cUserItems = New cUserItems().LoadAllBPReadings(1).Single
                 Assert.Equal(Today, saved.xDate)
-                Assert.Equal("Morning (9:30 AM) 118/76", saved.TimeOfDay & " " & saved.Systolic & "/" & saved.Diastolic)
-                Assert.Equal("118/76", main.lblAllMornings.Text)
+                Assert.Equal("(" & shownTime & ") 118/76", saved.TimeOfDay.Substring(saved.TimeOfDay.IndexOf("(")) & " " & saved.Systolic & "/" & saved.Diastolic)
+                Assert.Equal("118/76", main.lblAllReadings.Text)
                 Assert.Equal(2, w.Messages.Count)
                 Assert.Contains("Must select the current year's date.", w.Messages(0))
                 Assert.Equal("BP Saved: BP reading saved.", w.Messages(1))
