@@ -2,46 +2,22 @@
 ' as a line through its points, scaled to the axis bounds of its chart area, and nothing more.
 
 Public Enum GradientStyle
-    None
-    LeftRight
     TopBottom
-    Center
-    DiagonalLeft
-    DiagonalRight
-    HorizontalCenter
-    VerticalCenter
 End Enum
 
 Public Enum Docking
-    Top
-    Right
     Bottom
-    Left
 End Enum
 
 Public Enum SeriesChartType
-    Point
-    FastPoint
-    Bubble
     Line
 End Enum
 
 Public Enum MarkerStyle
-    None
-    Square
     Circle
 End Enum
 
 Public Enum ChartValueType
-    Auto
-    [Double]
-    [Single]
-    Int32
-    Int64
-    UInt32
-    UInt64
-    [String]
-    DateTime
     [Date]
 End Enum
 

@@ -3,14 +3,7 @@
 
 Namespace XtraEditors.Controls
     Public Enum BorderStyles
-        [Default]
-        NoBorder
-        Simple
-        Flat
-        HotFlat
-        UltraFlat
         Style3D
-        Office2003
     End Enum
 End Namespace
 
