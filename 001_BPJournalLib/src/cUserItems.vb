@@ -24,7 +24,7 @@ Public Class cUserItems
     Private mDiastolic As Integer
     Private mPulse As Integer
     Private mArm As String
-    Private mNotes As String
+    Private mNotes As String = ""
     Private mCountryLanguage As String
     Public Property ID() As Integer
         Get
@@ -383,8 +383,7 @@ Public Class cUserItems
 
     ''' <summary>
     ''' Date and time come from the clock as current-culture short strings, not from mDate or mTime.
-    ''' mNotes must not be Nothing, since Trim is called on it; that exception is caught and
-    ''' reported.
+    ''' mNotes starts empty, so a reading with no notes is saved with an empty Notes element.
     ''' </summary>
     Public Function SaveUserBPReading(ByVal Id As Integer) As Boolean
         Try

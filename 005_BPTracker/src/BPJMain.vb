@@ -177,8 +177,8 @@ Public Class BPJMain
     End Sub
 
     ''' <summary>
-    ''' Any result other than Cancel goes ahead with the export. It writes the rows currently in
-    ''' lvReadings, not a fresh query.
+    ''' Any result other than Cancel goes ahead with the export. It writes the heading and the rows
+    ''' currently in lvReadings, not a fresh query; each save starts a new CSVOutput.
     ''' </summary>
     Private Sub SaveBPReadings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveBPReadings.Click
 
@@ -186,6 +186,7 @@ Public Class BPJMain
         If SaveFileDlg.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
 
             'Call csv class
+            mCSVOutput = New BPJournalLib.CSVOutput
             mCSVOutput.ExportToCSV(SaveFileDlg.FileName, BPReadings.lvReadings)
 
         End If
@@ -372,7 +373,7 @@ Public Class BPJMain
         If My.Computer.Network.IsAvailable Then
             'Annotated below is web address for paypal container
 
-            Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID")
+            OpenTarget("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID")
 
         Else
             'If the network is not available show messagebox
@@ -385,7 +386,21 @@ Public Class BPJMain
     Private Sub UserManualMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UserManualMenuItem.Click
 
         ' The path is relative to the executable's folder.
-        Process.Start(Application.StartupPath + "\BPSettings\Blood Pressure RT Quick Reference.pdf")
+        OpenTarget(IO.Path.Combine(Application.StartupPath, "BPSettings", "Blood Pressure RT Quick Reference.pdf"))
+
+    End Sub
+
+    ''' <summary>
+    ''' Hands a document or an address on to the desktop; on Unix, Mono can do so only through
+    ''' xdg-open.
+    ''' </summary>
+    Private Sub OpenTarget(ByVal Target As String)
+
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & Target & """")
+        Else
+            Process.Start(Target)
+        End If
 
     End Sub
 

@@ -62,7 +62,7 @@ Public Class BPReadings
     End Sub
 
     ''' <summary>
-    ''' These fields hold the last chart range and are passed to the report unchanged.
+    ''' These fields hold the last chart range, 0 until one is loaded, and are passed to the report.
     ''' </summary>
     Dim MinYr As Integer
     Dim MinMth As Integer
@@ -71,10 +71,20 @@ Public Class BPReadings
     Dim MaxMth As Integer
     Dim MaxDay As Integer
     ''' <summary>
-    ''' The report range comes from the Min and Max fields, which the last chart range load set. The
-    ''' averages come from BPJMain's labels, read just before printing.
+    ''' The report range comes from the Min and Max fields, which the last chart range load set;
+    ''' before any, it is the current month, as the reading panel's chart. The user and the averages
+    ''' come from BPJMain, read just before printing.
     ''' </summary>
     Private Sub tsbPrintBPReport_ButtonClick(sender As Object, e As EventArgs) Handles tsbPrintBPReport.ButtonClick
+        mBPReport.Id = BPJMain.mUserId
+        If MinYr = 0 Then
+            MinYr = Year(Now)
+            MinMth = Month(Now)
+            MinDay = 1
+            MaxYr = Year(Now)
+            MaxMth = Month(Now)
+            MaxDay = DateTime.DaysInMonth(MaxYr, MaxMth)
+        End If
         BPStudyAverages()
         BPTODAverages()
         BPSpecificAverages()

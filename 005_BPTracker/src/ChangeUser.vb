@@ -84,7 +84,7 @@ Public Class ChangeUser
 
         ' A mismatch opens the country dialog instead of loading the person. OK must be pressed
         ' again afterwards.
-        If System.Threading.Thread.CurrentThread.CurrentCulture.Name <> uSets.GetCountryLang(Me.UserId) Then
+        If Not lstUsers.SelectedItem = Nothing AndAlso System.Threading.Thread.CurrentThread.CurrentCulture.Name <> uSets.GetCountryLang(Me.UserId) Then
             Dim oCountry As New CountryRegion
 
             Dim crrShortCountry As String = System.Threading.Thread.CurrentThread.CurrentCulture.EnglishName

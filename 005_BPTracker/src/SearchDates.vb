@@ -15,7 +15,7 @@ Public Class SearchDates
     ''' </summary>
     Private Function IsDatesValid() As Boolean
         ''the startdate must be lower than the end date, reject otherwise.
-        If dtpStartDate.Value > dtpEndDate.Value Then
+        If dtpStartDate.Value.Date > dtpEndDate.Value.Date Then
             MessageBox.Show("Invalid dates. 'Start Date' cannot be greater than 'End Date'. An example would be, Start Date: 3/2/2010 - End Date: 7/30/2013.", "Date Message...", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False 'Do not process further
         Else
@@ -48,7 +48,7 @@ Public Class SearchDates
     Private Sub SearchReadings()
         ' The flag stays True through both loads and is cleared only after the chart call.
         BPReadings.TrackNonCurrentDates = True
-        BPReadings.LoadSearchedDatesReadings(dtpStartDate.Value, dtpEndDate.Value)
+        BPReadings.LoadSearchedDatesReadings(dtpStartDate.Value.Date, dtpEndDate.Value.Date)
 
         ''' Load End-Year, End-Month, End-Day
         Dim endYear As Integer

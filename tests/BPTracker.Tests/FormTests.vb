@@ -87,8 +87,18 @@ Public Class FormTests
             Dim targets As New cUserItems
             targets.LoadUserTargets(1)
             Assert.Equal("120/80 70", targets.TargetSys & "/" & targets.TargetDia & " " & targets.TargetHR)
-            Assert.Equal("New User Message...: A name must be filled in. New user not saved.", w.Messages(0))
-            Assert.Equal("BP Targets Message...: Could not update Targets. Enter in a target Heart Rate.", w.Messages(1))
+            Assert.Equal({"New User Message...: A name must be filled in. New user not saved.",
+                          "BP Targets Message...: Could not update Targets. Enter in a target Heart Rate.",
+                          "BP Targets Message: Blood Pressure Targets Saved."}, w.Messages)
+
+            main.tsbNewUser.PerformClick()
+            InPane(Of TextBox)("txtName").Text = "Bob"
+            InPane(Of Button)("btnSave").PerformClick()
+            Assert.Equal("0", InPane(Of TextBox)("txtSystolic").Text)
+            InPane(Of Button)("btnCancel").PerformClick()
+            Assert.EndsWith("! Bob", main.tslUserName.Text)
+            Assert.Equal(2, main.mUserId)
+            Assert.Equal(3, w.Messages.Count)
         End Using
     End Sub
 
@@ -105,6 +115,10 @@ Public Class FormTests
             Assert.False(main.GroupControl4.Enabled)
             Assert.Equal("Hello!", main.tslUserName.Text)
 
+            Forms.ChangeUser.lstUsers.SelectedIndex = 0
+            Forms.ChangeUser.btnAddUser.PerformClick()
+            InPane(Of Button)("btnCancel").PerformClick()
+            Forms.ChangeUser.btnOK.PerformClick()
             Choose("Bob")
             Choose("Ann")
 
@@ -112,9 +126,10 @@ Public Class FormTests
             Assert.Equal("130/85 120/80 555-0100", main.lblSevenDays.Text & " " & main.lblTargetBP.Text & " " & main.lblPhysicianPhone.Text)
             Assert.True(main.GroupControl4.Enabled)
             Assert.Same(Forms.BPNote.Panel1, main.SplitContainer2.Panel1.Controls(0))
-            Assert.Equal(2, w.Messages.Count)
-            Assert.StartsWith("Country Message!: Country: (United States)", w.Messages(0))
-            Assert.StartsWith("Country/Region", w.Messages(1))
+            Assert.Equal(3, w.Messages.Count)
+            Assert.Equal("Message...: Select a name to continue.", w.Messages(0))
+            Assert.StartsWith("Country Message!: Country: (United States)", w.Messages(1))
+            Assert.StartsWith("Country/Region", w.Messages(2))
         End Using
     End Sub
 
@@ -163,17 +178,19 @@ Public Class FormTests
                 .ComboBox1.Text = "150"
                 .ComboBox2.Text = "95"
                 .ComboBox3.Text = "80"
-                .ComboBox4.Text = "High Stress"
                 .rdRight.Checked = True
-                ClickAfterTyping(.btnSave, .ComboBox1, .ComboBox2, .ComboBox3, .ComboBox4)
+                ClickAfterTyping(.btnSave, .ComboBox1, .ComboBox2, .ComboBox3)
                 Assert.Equal(1, .BPChart.Series(0).Points.Count)
             End With
 
             Dim saved As cUserItems = New cUserItems().LoadAllBPReadings(1).Single
-            Assert.Equal("High 150/95 Right High Stress", saved.Risk & " " & saved.Systolic & "/" & saved.Diastolic & " " & saved.Arm & " " & saved.Notes)
+            Assert.Equal("High 150/95 Right ()", saved.Risk & " " & saved.Systolic & "/" & saved.Diastolic & " " & saved.Arm & " (" & saved.Notes & ")")
+            Dim ns As XNamespace = "urn:BPJ:Readings"
+            Dim stored As XElement = XElement.Load(ReadingsFile()).Descendants(ns + "Reading").Single
+            Assert.Equal("1 Ann", stored.Element(ns + "ID").Value & " " & stored.Element(ns + "Name").Value)
             Assert.Equal(1, Forms.BPReadings.lvReadings.Items.Count)
             Assert.Equal("150/95 Red Hypertension Red", main.lblSevenDays.Text & " " & main.lblSevenDays.ForeColor.Name & " " & main.lblBPStatus.Text & " " & main.lblBPStatus.ForeColor.Name)
-            Assert.Equal("150/95 0/0 150/95 80", main.lblRightArm.Text & " " & main.lblLeftArm.Text & " " & main.lblHighStress.Text & " " & main.lblHighStressPulse.Text)
+            Assert.Equal("150/95 80 0/0", main.lblRightArm.Text & " " & main.lblRightArmPulse.Text & " " & main.lblLeftArm.Text)
             Assert.StartsWith("BP Reading Message...: A Systolic reading must be filled in.", w.Messages.Single)
         End Using
     End Sub
@@ -209,13 +226,19 @@ Public Class FormTests
         End Using
     End Sub
 
+    Private Shared ReadOnly FiveDaysAgo() As Integer = {0, 10, 25, 60, 150}
+
     Private Shared Sub FiveReadings()
         ResetJournal()
         AddUser("Ann", "en-US")
-        For Each days As Integer In {0, 10, 25, 60, 150}
+        For Each days As Integer In FiveDaysAgo
             AddReading(1, days, "Morning", 120, 80, 60, "Left", "")
         Next
     End Sub
+
+    Private Shared Function ThisMonthOfFive() As Integer
+        Return FiveDaysAgo.Count(Function(d) Today.AddDays(-d).Month = Today.Month AndAlso Today.AddDays(-d).Year = Today.Year)
+    End Function
 
     <Fact>
     Public Sub RangesListTheirReadingsAndChartThem()
@@ -231,9 +254,8 @@ Public Class FormTests
                 Next
                 .ToolStripComboBox1.SelectedIndex = Today.Month - 1
             End With
-            Dim thisMonth As Integer = {0, 10, 25, 60, 150}.Count(Function(d) Today.AddDays(-d).Month = Today.Month AndAlso Today.AddDays(-d).Year = Today.Year)
-            Assert.Equal(thisMonth, Forms.BPReadings.lvReadings.Items.Count)
-            Assert.Equal(thisMonth, InPane(Of Chart)("BPChart").Series(0).Points.Count)
+            Assert.Equal(ThisMonthOfFive(), Forms.BPReadings.lvReadings.Items.Count)
+            Assert.Equal(ThisMonthOfFive(), InPane(Of Chart)("BPChart").Series(0).Points.Count)
             Assert.Equal({"1 BP Readings from one week ago.", "2 BP Readings from two weeks ago.", "2 BP Readings from three weeks ago.",
                           "3 BP Readings from four weeks ago.", "4 BP Readings from three months ago.", "5 BP Readings from six months ago.",
                           "5 BP Readings for all months and years."}, shown)
@@ -246,15 +268,17 @@ Public Class FormTests
         Using w As New DialogWatcher
             Start()
             Choose("Ann")
-            Forms.BPReadings.tslSearchDate.PerformClick()
             Dim search = Sub(first As Date, last As Date)
+                             Forms.BPReadings.tslSearchDate.PerformClick()
                              InPane(Of DateTimePicker)("dtpStartDate").Value = first
                              InPane(Of DateTimePicker)("dtpEndDate").Value = last
                              InPane(Of Button)("btnSearch").PerformClick()
                          End Sub
             search(Today, Today.AddDays(-1))
             search(Today.AddYears(-4), Today)
-            search(Today.AddDays(-30), Today)
+            search(Today.AddDays(-10).AddHours(12), Today.AddDays(-10).AddHours(11))
+            Assert.Equal(1, Forms.BPReadings.lvReadings.Items.Count)
+            search(Today.AddDays(-25).AddHours(12), Today.AddHours(11))
 
             Assert.Equal(3, Forms.BPReadings.lvReadings.Items.Count)
             Assert.Equal(3, InPane(Of Chart)("BPChart").Series(1).Points.Count)
@@ -287,19 +311,45 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub ReportPreviewShowsTheUserAndTheListedReadings()
+    Public Sub EachCsvSaveHoldsTheHeadingAndTheRowsListedThen()
         FiveReadings()
-        Dim shown As String = ""
+        Dim csv As String = ""
+        Dim saves As Integer = 0
         Using w As New DialogWatcher(Sub(f)
-                                         Dim report As BPJReport = f.Controls.OfType(Of BPJReport).Single
-                                         shown = CType(report.BPStudyAvgsBindingSrc(0), ReportOptions).Name & " " & report.BPReadingsBindingSrc.Count & " " & report.Chart1.Series(0).Points.Count
+                                         If f.Text <> Forms.BPJMain.SaveFileDlg.Title Then Return
+                                         saves += 1
+                                         csv = Path.Combine(Path.GetTempPath, "listed" & saves & ".csv")
+                                         File.Delete(csv)
+                                         f.Controls.OfType(Of ComboBox).ElementAt(1).Text = csv
+                                         f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
                                      End Sub)
             Dim main As BPJMain = Start()
             Choose("Ann")
+            Forms.BPReadings.tsbTwoWks.PerformClick()
+            main.SaveBPReadings.PerformClick()
+            Forms.BPReadings.tsbOneWk.PerformClick()
+            main.SaveBPReadings.PerformClick()
+            Assert.Equal("CSV File Saved...: Successfully saved to: " & csv, w.Messages.Last)
+        End Using
+        Dim lines() As String = File.ReadAllLines(csv)
+        Assert.Equal({"Risk,Date,Time,Time_Of_Day,Systolic,Diastolic,Pulse,Arm,Notes", "Normal," & Today.ToShortDateString & ",8:00 AM,Morning,120,80,60,Left,"}, lines)
+    End Sub
+
+    <Fact>
+    Public Sub ReportPreviewShowsTheUserAndTheListedReadings()
+        FiveReadings()
+        Dim shown As New List(Of String)
+        Using w As New DialogWatcher(Sub(f)
+                                         Dim report As BPJReport = f.Controls.OfType(Of BPJReport).Single
+                                         shown.Add(CType(report.BPStudyAvgsBindingSrc(0), ReportOptions).Name & " " & report.BPReadingsBindingSrc.Count & " " & report.Chart1.Series(0).Points.Count)
+                                     End Sub)
+            Dim main As BPJMain = Start()
+            Choose("Ann")
+            main.PreviewPrintBPReportToolStripMenuItem.PerformClick()
             Forms.BPReadings.tsbOneMonth.PerformClick()
             main.PreviewPrintBPReportToolStripMenuItem.PerformClick()
         End Using
-        Assert.Equal("Ann 3 3", shown)
+        Assert.Equal({"Ann 0 " & ThisMonthOfFive(), "Ann 3 3"}, shown)
     End Sub
 
     <Fact>
@@ -316,6 +366,25 @@ Public Class FormTests
         Assert.Equal(1, Forms.BPNote.TabControl1.SelectedIndex)
         main.EnterBPReadingToolStripMenuItem.PerformClick()
         Assert.Equal(0, Forms.BPNote.TabControl1.SelectedIndex)
+    End Sub
+
+    <Fact>
+    Public Sub QuickReferenceIsHandedToTheDesktop()
+        ResetJournal()
+        AddUser("Ann", "en-US")
+        Dim opened As String = Path.Combine(Path.GetTempPath, "opened.txt")
+        Dim browser As String = Path.Combine(Path.GetTempPath, "browser.sh")
+        File.Delete(opened)
+        File.WriteAllText(browser, "#!/bin/sh" & vbLf & "echo ""$@"" >> '" & opened & "'" & vbLf)
+        Process.Start("chmod", "+x '" & browser & "'").WaitForExit()
+        Environment.SetEnvironmentVariable("BROWSER", browser)
+        Start().UserManualMenuItem.PerformClick()
+        Dim waited As Integer = 0
+        Do Until File.Exists(opened) OrElse waited > 100
+            Threading.Thread.Sleep(100)
+            waited += 1
+        Loop
+        Assert.Contains(Path.Combine(Application.StartupPath, "BPSettings", "Blood Pressure RT Quick Reference.pdf"), File.ReadAllText(opened))
     End Sub
 
     <Fact>

@@ -72,14 +72,15 @@ Public Module TestSupport
 End Module
 
 ''' <summary>
-''' While it lives, answers every modal window that opens on this thread: it records the caption and
-''' the message, lets a test look at the window, then closes it with Yes.
+''' While it lives, answers every modal window that opens on this thread, once each time it shows: it
+''' records the caption and the message, lets a test look at the window, then closes it with Yes.
 ''' </summary>
 Public Class DialogWatcher
     Implements IDisposable
 
     Private WithEvents mTimer As New Timer With {.Interval = 100}
     Private mInspect As Action(Of Form)
+    Private mAnswered As New HashSet(Of Form)
     Public ReadOnly Messages As New List(Of String)
 
     Public Sub New(Optional ByVal Inspect As Action(Of Form) = Nothing)
@@ -88,8 +89,9 @@ Public Class DialogWatcher
     End Sub
 
     Private Sub mTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mTimer.Tick
+        mAnswered.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If f.Modal AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
+            If f.Modal AndAlso f.Visible AndAlso mAnswered.Add(f) Then
                 Dim text = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Messages.Add(f.Text & ": " & If(text Is Nothing, "", CStr(text.GetValue(f))))
                 If mInspect IsNot Nothing Then mInspect(f)
