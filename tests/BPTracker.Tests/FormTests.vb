@@ -68,6 +68,7 @@ Public Class FormTests
     <Fact>
     Public Sub WithNoUsersTheNewUserIsSavedThenGivenTargets()
         ResetJournal()
+        AddReading(1, 0, "Morning", 130, 85, 70, "Left", "")
         Using w As New DialogWatcher
             Dim main As BPJMain = Start()
             InPane(Of Button)("btnSave").PerformClick()
@@ -90,6 +91,7 @@ Public Class FormTests
             Assert.Equal({"New User Message...: A name must be filled in. New user not saved.",
                           "BP Targets Message...: Could not update Targets. Enter in a target Heart Rate.",
                           "BP Targets Message: Blood Pressure Targets Saved."}, w.Messages)
+            Assert.Equal(1, Forms.BPReadings.lvReadings.Items.Count)
 
             main.tsbNewUser.PerformClick()
             InPane(Of TextBox)("txtName").Text = "Bob"
@@ -98,6 +100,9 @@ Public Class FormTests
             InPane(Of Button)("btnCancel").PerformClick()
             Assert.EndsWith("! Bob", main.tslUserName.Text)
             Assert.Equal(2, main.mUserId)
+            Assert.Equal("0/0 0 0/0 ", main.lblTargetBP.Text & " " & main.lblTargetHR.Text & " " & main.lblHighBP.Text & " " & main.lblPhysicianPhone.Text)
+            Assert.Equal(0, Forms.BPReadings.lvReadings.Items.Count)
+            Assert.Equal(0, Forms.BPNote.BPChart.Series.Sum(Function(series) series.Points.Count))
             Assert.Equal(3, w.Messages.Count)
         End Using
     End Sub
