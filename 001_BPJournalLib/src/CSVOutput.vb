@@ -32,8 +32,8 @@ Public Class CSVOutput
             Dim SelectedItem As System.Windows.Forms.ListViewItem
             Dim BloodPressure() As String
             Dim Risk() As String
-            ' Sub-item 2 is split at "(". For example, "8:15 (Morning)" gives the time "8:15" and
-            ' the time of day "Morning". Without a "(" the index fails and nothing is written.
+            ' Sub-item 2 is split at "(". For example, "Morning (8:15 AM)" gives the time of day
+            ' "Morning" and the time "8:15 AM". Without a "(" the index fails and nothing is written.
             For Each SelectedItem In LstView.Items
 
                 ReadingValues.Add(SelectedItem.Text) 'risk level
@@ -41,9 +41,9 @@ Public Class CSVOutput
                 'time
                 'times of day
                 BloodPressure = SelectedItem.SubItems(2).Text.Split(New Char() {"("})
-                'remove the closing bracket from time of day
+                'remove the closing bracket from time
                 ReadingValues.Add(BloodPressure(1).Replace(")", "").Trim)
-                'time
+                'time of day
                 ReadingValues.Add(BloodPressure(0).Trim)
                 'bp
                 Dim Readings As String = SelectedItem.SubItems(3).Text
@@ -56,8 +56,10 @@ Public Class CSVOutput
                 ReadingValues.Add(SelectedItem.SubItems(4).Text)
                 'arm
                 ReadingValues.Add(SelectedItem.SubItems(5).Text)
-                'notes
-                ReadingValues.Add(SelectedItem.SubItems(6).Text)
+                'notes, quoted when they hold a comma or a quote
+                Dim Notes As String = SelectedItem.SubItems(6).Text
+                If Notes.IndexOfAny(New Char() {",", """"}) >= 0 Then Notes = """" & Notes.Replace("""", """""") & """"
+                ReadingValues.Add(Notes)
                 'write the reading to CSV file
                 Line = Join(ReadingValues.ToArray, ",")
                 CSVBuilder.AppendLine(Line)

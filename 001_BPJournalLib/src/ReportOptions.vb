@@ -525,8 +525,8 @@ Public Class ReportOptions
     End Sub
 
     ''' <summary>
-    ''' Formats the date as short-date text in the user's culture and converts that text back to a
-    ''' DateTime. On failure it shows a message and returns Nothing, which for DateTime is
+    ''' Formats the date as short-date text in the user's culture and parses that text back in the
+    ''' same culture. On failure it shows a message and returns Nothing, which for DateTime is
     ''' DateTime.MinValue, so the query bound falls back to that value.
     ''' </summary>
     Private Function MinDateX(ByVal MinMonth As Integer, ByVal MinDay As Integer, ByVal MinYear As Integer) As DateTime
@@ -534,7 +534,7 @@ Public Class ReportOptions
             Dim UserInfo As New cUserItems
             Dim DateX As New DateTime(MinYear, MinMonth, MinDay)
             Dim CountryLanguage As New Globalization.CultureInfo(UserInfo.GetCountryLang(mId))
-            Dim NewMnDtX As DateTime = CStr(DateX.ToString("d", CountryLanguage))
+            Dim NewMnDtX As DateTime = DateTime.Parse(DateX.ToString("d", CountryLanguage), CountryLanguage)
             Return NewMnDtX
         Catch ex As Exception
             MessageBox.Show("Invalid date format. " & ex.Message, "Date Fomat Error!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -551,7 +551,7 @@ Public Class ReportOptions
             Dim UserInfo As New cUserItems
             Dim DateX As New DateTime(MaxYear, MaxMonth, MaxDay)
             Dim CountryLanguage As New Globalization.CultureInfo(UserInfo.GetCountryLang(mId))
-            Dim NewMxDtX As DateTime = CStr(DateX.ToString("d", CountryLanguage))
+            Dim NewMxDtX As DateTime = DateTime.Parse(DateX.ToString("d", CountryLanguage), CountryLanguage)
             Return NewMxDtX
         Catch ex As Exception
             MessageBox.Show("Invalid date format. " & ex.Message, "Date Fomat Error!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

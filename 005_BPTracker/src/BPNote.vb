@@ -144,10 +144,9 @@ Public Class BPNote
             Dim MyDate As New DateTime(MinYear, MinMonth, MinDay)
             Dim Ciul As New System.Globalization.CultureInfo(myUser.GetCountryLang(BPJMain.mUserId))
 
-            ' Formats the date in the user's culture, then converts the string back to DateTime;
-            ' that implicit conversion parses with the current culture, and a parse failure lands
-            ' in the Catch below.
-            Dim LocalDate As DateTime = CStr(MyDate.ToString("d", Ciul))
+            ' Formats the date in the user's culture, then parses the string back in that culture;
+            ' a parse failure lands in the Catch below.
+            Dim LocalDate As DateTime = DateTime.Parse(MyDate.ToString("d", Ciul), Ciul)
             Return LocalDate
 
         Catch ex As Exception
@@ -168,7 +167,7 @@ Public Class BPNote
 
             Dim Ciul As New System.Globalization.CultureInfo(myUser.GetCountryLang(BPJMain.mUserId))
 
-            Dim LocalDate As DateTime = CStr(MyDate.ToString("d", Ciul))
+            Dim LocalDate As DateTime = DateTime.Parse(MyDate.ToString("d", Ciul), Ciul)
             Return LocalDate
         Catch ex As Exception
             MessageBox.Show("Invalid date format. " & ex.Message, "Date Fomat Error!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -449,6 +448,7 @@ Public Class BPNote
         ' ShowDialog blocks until the dialog closes, so the list and chart reload only after a
         ' backdated reading may have been saved.
         ManualBPNote.ShowDialog()
+        ManualBPNote.Dispose()
 
         BPReadings.LoadBPReadingsByCurMonth(Now.Month)
         LoadCurMonthChart()

@@ -231,7 +231,7 @@ Public Class BPReadings
         MaxTheYear = Year(Now)
         MaxMonth = Month(Now)
         numOfDays = DateTime.DaysInMonth(MaxTheYear, MaxMonth)
-        mBPNote = New BPNote
+        mBPNote = BPNote
         mBPNote.LoadChartProp(MinTheYear, MinMonth, MinDay, MaxTheYear, MaxMonth, numOfDays)
         Me.mBPReport.Id = BPJMain.mUserId
         Me.MinYr = MinTheYear
@@ -256,7 +256,7 @@ Public Class BPReadings
         MaxTheYear = Year(Now)
         MaxMonth = Month(Now)
         numOfDays = DateTime.DaysInMonth(MaxTheYear, MaxMonth)
-        mBPNote = New BPNote
+        mBPNote = BPNote
         mBPNote.LoadChartProp(MinTheYear, MinMonth, MinDay, MaxTheYear, MaxMonth, numOfDays)
         Me.mBPReport.Id = BPJMain.mUserId
         Me.MinYr = MinTheYear
@@ -384,6 +384,13 @@ Public Class BPReadings
         Dim mListViewItem As ListViewItem
         Dim cUserItems As New cUserItems
         lvReadings.Items.Clear()
+        ' The report takes the whole months that SearchDates charts.
+        Me.MinYr = MinDateX.Year
+        Me.MinMth = MinDateX.Month
+        Me.MinDay = 1
+        Me.MaxYr = MaxDateX.Year
+        Me.MaxMth = MaxDateX.Month
+        Me.MaxDay = DateTime.DaysInMonth(MaxYr, MaxMth)
         If cUserItems.LoadAllBPReadingsCount > 0 Then
             For Each mBPItem As cUserItems In cUserItems.LoadSearchedDatesReadings(BPJMain.mUserId, MinDateX, MaxDateX)
                 mListViewItem = New ListViewItem

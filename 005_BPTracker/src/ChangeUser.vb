@@ -97,6 +97,7 @@ Public Class ChangeUser
 
             oCountry.UserId = Me.UserId
             oCountry.ShowDialog()
+            oCountry.Dispose()
 
         Else
             'Makes sure that selected item is valid 

@@ -264,6 +264,12 @@ Public Class FormTests
             Assert.Equal({"1 BP Readings from one week ago.", "2 BP Readings from two weeks ago.", "2 BP Readings from three weeks ago.",
                           "3 BP Readings from four weeks ago.", "4 BP Readings from three months ago.", "5 BP Readings from six months ago.",
                           "5 BP Readings for all months and years."}, shown)
+
+            Call New cUserItems().UpdateCountryLang(1, "en-GB")
+            Forms.BPReadings.tsbThreeMonths.PerformClick()
+            Assert.Same(Forms.BPNote.BPChart, InPane(Of Chart)("BPChart"))
+            Assert.Equal(4, Forms.BPNote.BPChart.Series(0).Points.Count)
+            Assert.Equal("Country Saved...: Country is now updated.", w.Messages.Single)
         End Using
     End Sub
 
@@ -345,16 +351,23 @@ Public Class FormTests
         FiveReadings()
         Dim shown As New List(Of String)
         Using w As New DialogWatcher(Sub(f)
-                                         Dim report As BPJReport = f.Controls.OfType(Of BPJReport).Single
-                                         shown.Add(CType(report.BPStudyAvgsBindingSrc(0), ReportOptions).Name & " " & report.BPReadingsBindingSrc.Count & " " & report.Chart1.Series(0).Points.Count)
+                                         For Each report As BPJReport In f.Controls.OfType(Of BPJReport)
+                                             shown.Add(CType(report.BPStudyAvgsBindingSrc(0), ReportOptions).Name & " " & report.BPReadingsBindingSrc.Count & " " & report.Chart1.Series(0).Points.Count)
+                                         Next
                                      End Sub)
             Dim main As BPJMain = Start()
             Choose("Ann")
             main.PreviewPrintBPReportToolStripMenuItem.PerformClick()
             Forms.BPReadings.tsbOneMonth.PerformClick()
             main.PreviewPrintBPReportToolStripMenuItem.PerformClick()
+            Forms.BPReadings.tslSearchDate.PerformClick()
+            InPane(Of DateTimePicker)("dtpStartDate").Value = Today.AddDays(-200)
+            InPane(Of Button)("btnSearch").PerformClick()
+            main.PreviewPrintBPReportToolStripMenuItem.PerformClick()
+            Call New cUserItems().UpdateCountryLang(1, "en-GB")
+            main.PreviewPrintBPReportToolStripMenuItem.PerformClick()
         End Using
-        Assert.Equal({"Ann 0 " & ThisMonthOfFive(), "Ann 3 3"}, shown)
+        Assert.Equal({"Ann 0 " & ThisMonthOfFive(), "Ann 3 3", "Ann 5 5", "Ann 5 5"}, shown)
     End Sub
 
     <Fact>

@@ -195,13 +195,15 @@ Public Class JournalLibraryTests
     Public Sub CsvHoldsTheHeadingThenTheListedRows()
         Dim lv As New ListView
         lv.Items.Add(New ListViewItem({"Normal", "12/1/2026", "Morning (8:00 AM)", "120/80", "60", "Left", "Low Stress"}))
+        lv.Items.Add(New ListViewItem({"High", "12/2/2026", "Evening (9:00 PM)", "150/95", "80", "Right", "Dizzy, ""tired"""}))
         Dim csv As String = Path.Combine(Path.GetTempPath, "readings.csv")
         Using w As New DialogWatcher
             Call New CSVOutput().ExportToCSV(csv, lv)
             Call New CSVOutput().ExportToCSV("", lv)
             Assert.Equal({"CSV File Saved...: Successfully saved to: " & csv, "CSV File Error...: Could not save blood pressure readings to CSV file."}, w.Messages)
         End Using
-        Assert.Equal({"Risk,Date,Time,Time_Of_Day,Systolic,Diastolic,Pulse,Arm,Notes", "Normal,12/1/2026,8:00 AM,Morning,120,80,60,Left,Low Stress"}, File.ReadAllLines(csv))
+        Assert.Equal({"Risk,Date,Time,Time_Of_Day,Systolic,Diastolic,Pulse,Arm,Notes", "Normal,12/1/2026,8:00 AM,Morning,120,80,60,Left,Low Stress",
+                      "High,12/2/2026,9:00 PM,Evening,150,95,80,Right,""Dizzy, """"tired"""""""}, File.ReadAllLines(csv))
     End Sub
 
     <Fact>

@@ -84,6 +84,50 @@ Public Class RALTENORTests
     End Sub
 
     <Fact>
+    Public Sub ManagersTakeProvidersMadeInCode()
+        Try
+            RALTENORKeyMgmtManager.Reset()
+            Dim keys As New Cryptography.Configuration.RALTENORKeyMgmtConfigProvider With {.ProviderName = "InCode", .Type = "RALTENOR.Cryptography.Providers.RALTENORKeyMgmtNone", .Assembly = "RALTENOR.KeyManagement"}
+            Assert.Equal("", RALTENORKeyMgmtManager.InitProvider(keys).AppName)
+            RALTENORConfigManager.Reset()
+            Dim settings As New Configuration.Configuration.RALTENORConfigConfigProvider With {.ProviderName = "InCode", .Type = "RALTENOR.Configuration.Providers.RALTENORConfigProviderXml", .Assembly = "RALTENOR.Configuration"}
+            Assert.False(RALTENORConfigManager.InitProvider(settings).UseCrypto)
+
+            RALTENORSymmetricManager.Provider = New Cryptography.Providers.RALTENORSymmetricRijndael
+            RALTENORKeyMgmtManager.Provider = New Cryptography.Providers.RALTENORKeyMgmtNone
+            RALTENORConfigManager.Provider = New Configuration.Providers.RALTENORConfigProviderXml
+            Assert.Equal("Rijndael", RALTENORSymmetricManager.GetProvider("Rijndael").ConfigurationProvider.ProviderName)
+            Assert.Equal("KeyXml", RALTENORKeyMgmtManager.GetProvider("KeyXml").ConfigurationProvider.ProviderName)
+            Assert.Equal("Xml", RALTENORConfigManager.GetProvider("Xml").ConfigurationProvider.ProviderName)
+        Finally
+            RALTENORSymmetricManager.Reset()
+            RALTENORKeyMgmtManager.Reset()
+            RALTENORConfigManager.Reset()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' While the key file is away a default comes back as given and every use of the key fails;
+    ''' once it is back the key loads.
+    ''' </summary>
+    <Fact>
+    Public Sub UnreadableKeyFailsEachUseUntilItLoads()
+        Dim prov As RALTENORConfigProvider = SettingsProvider("Xml")
+        File.Move("TestKey.xml", "TestKey.away")
+        Try
+            For Each name As String In {"AppSettings", "Xml", "Registry"}
+                Assert.Equal("7", SettingsProvider(name).GetSetting("NoSuchKey", "7"))
+            Next
+            Assert.Throws(Of NorlaVikException)(Sub() prov.SaveSetting(KEY, "secret", RALTENORConfigProvider.RALTENORConfigCrypto.Encrypt))
+            Assert.Throws(Of NorlaVikException)(Sub() prov.SaveSetting(KEY, "secret", RALTENORConfigProvider.RALTENORConfigCrypto.Encrypt))
+        Finally
+            File.Move("TestKey.away", "TestKey.xml")
+        End Try
+        prov.SaveSetting(KEY, "secret", RALTENORConfigProvider.RALTENORConfigCrypto.Encrypt)
+        Assert.Equal("secret", ReadBack("Xml", True))
+    End Sub
+
+    <Fact>
     Public Sub MissingSectionRaisesApplicationException()
         Dim cfg As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "NoSections.config")
         File.WriteAllText(cfg, "<configuration />")
@@ -144,6 +188,10 @@ Public Class RALTENORTests
         Assert.Equal(writer.PublicKey, reader.PublicKey)
         Assert.Equal(writer.PrivateKey, reader.PrivateKey)
         Assert.Equal(Protect, reader.EncryptKeyInfo)
+        If Protect Then
+            reader.AppName = "AnotherApp"
+            Assert.ThrowsAny(Of Exception)(Function() reader.Read())
+        End If
     End Sub
 
 End Class

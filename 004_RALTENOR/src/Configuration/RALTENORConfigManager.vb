@@ -153,7 +153,7 @@ Namespace Configuration
             Dim pProvider As RALTENORConfigProvider = Nothing
 
             'Check to see if default is pointing to same provider name
-            If mdefProvider IsNot Nothing Then
+            If mdefProvider IsNot Nothing AndAlso mdefProvider.ConfigurationProvider IsNot Nothing Then
                 ' Names compare case-insensitively, so "Main" and "MAIN" find the same entry. A
                 ' match with the cached default returns that same instance instead of creating a
                 ' new one.
@@ -228,7 +228,7 @@ Namespace Configuration
                 ' copy.
                 xProvider.Attributes = cp.ExtraAttributesCollection
                 'Set the Cryptography Flag
-                If ConfigurationProviders.SymmetricProvider.Trim() = "" Then
+                If ConfigurationProviders Is Nothing OrElse ConfigurationProviders.SymmetricProvider.Trim() = "" Then
                     xProvider.UseCrypto = False
                 Else
                     xProvider.UseCrypto = True

@@ -169,9 +169,9 @@ Namespace Configuration
                 Return mstrXPath
             End Get
             Set(ByVal Value As String)
-                ' Value must not be Nothing. Slashes are added before backslashes are converted,
-                ' so " configuration\appSettings " becomes "/configuration/appSettings/".
-                mstrXPath = Value.Trim
+                ' Value must not be Nothing. Backslashes are converted before slashes are added,
+                ' so " configuration\appSettings\ " becomes "/configuration/appSettings/".
+                mstrXPath = Value.Trim.Replace("\", "/")
                 If Not mstrXPath.StartsWith("/") Then
                     mstrXPath = "/" & mstrXPath
                 End If
@@ -333,12 +333,13 @@ Namespace Configuration
         ''' Initialize the crypto object.
         ''' </summary>
         Protected Overridable Sub InitCryptoObject()
-            ' This runs only when crypto is on and the objects have not been built yet. The
+            ' This runs only when crypto is on and the objects have not been built yet, or the key
+            ' did not load the last time. The
             ' symmetric provider is the one named by the section's SymmetricProvider attribute.
             If mboolUseCrypto AndAlso Not mboolCryptoCreated Then
                 Me.mSymmetric = RALTENORSymmetricManager.GetProvider(RALTENORConfigManager.ConfigurationProviders.SymmetricProvider)
-                mboolCryptoCreated = True
                 Me.SymmetricKeyLoad()
+                mboolCryptoCreated = True
             End If
         End Sub
 

@@ -95,7 +95,7 @@ Namespace Cryptography.Symmetric
             Dim cp As RALTENORSymmetricConfigProvider
 
             ' if our Default Provider has the same name, return it instead
-            If Not mdefProvider Is Nothing Then
+            If Not mdefProvider Is Nothing AndAlso Not mdefProvider.ConfigurationProvider Is Nothing Then
                 If mdefProvider.ConfigurationProvider.ProviderName.ToLower = _
                   ProviderName.ToLower Then
                     prov = mdefProvider

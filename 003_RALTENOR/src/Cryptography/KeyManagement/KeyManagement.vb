@@ -253,7 +253,7 @@ Namespace Cryptography.KeyManagement
             ' First check if the Module level provider has already been instantiated,
             ' and if it matches the one asked for simply return the pointer to avoid
             ' re-instantiation.
-            If Not mdefProvider Is Nothing Then
+            If Not mdefProvider Is Nothing AndAlso Not mdefProvider.ConfigurationProvider Is Nothing Then
                 ' Names are compared case-insensitively, here and in the loop below. A match with
                 ' the cached default returns that instance instead of loading the assembly again.
                 If mdefProvider.ConfigurationProvider.ProviderName.ToLower() = ProviderName.ToLower() Then
@@ -349,7 +349,7 @@ Namespace Cryptography.KeyManagement
 
                 ' Now initialize based on properties in Configuration
                 prov.ConfigurationProvider = cp
-                prov.AppName = mConfigs.AppName
+                If Not mConfigs Is Nothing Then prov.AppName = mConfigs.AppName
                 ' The provider shares the element's extra attribute collection rather than holding
                 ' a copy.
                 prov.Attributes = cp.ExtraAttributesCollection
@@ -425,7 +425,8 @@ Namespace Cryptography.KeyManagement
         Private mstrAppName As String = String.Empty
         Private mAttributes As NameValueCollection = Nothing
         ''' <summary>
-        ''' One instance per provider, set up once in the constructor. EncryptAllText and
+        ''' One instance per provider, set up in the constructor; setting AppName sets its Entropy
+        ''' again. EncryptAllText and
         ''' DecryptAllText both use it, so text is decrypted with the same Entropy and DataStore
         ''' settings it was encrypted with.
         ''' </summary>
@@ -494,6 +495,7 @@ Namespace Cryptography.KeyManagement
             Set(ByVal Value As String)
 
                 mstrAppName = Value
+                mdp.Entropy = Common.RALTENORString.ReverseString(Value & "1991")
 
             End Set
 

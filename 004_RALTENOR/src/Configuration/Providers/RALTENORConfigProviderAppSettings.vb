@@ -27,13 +27,12 @@ Namespace Configuration.Providers
             strSetting = ConfigurationManager.AppSettings(key)
 
             If strSetting Is Nothing Then
-                strValue = DefaultValue
+                Return DefaultValue
             Else
                 strValue = strSetting
             End If
 
-            ' DefaultValue also goes through Decrypt, so a default must be in a form Decrypt
-            ' accepts.
+            ' Only a stored value goes through Decrypt; DefaultValue is returned as given.
             Return Decrypt(strValue)
 
         End Function

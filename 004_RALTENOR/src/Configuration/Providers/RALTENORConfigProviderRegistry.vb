@@ -89,8 +89,10 @@ Namespace Configuration.Providers
             Catch ex As Exception
                 Throw CreateException(ex, "Exception in RALTENORConfigProviderRegistry.GetSetting() Method", CLASS_NAME, "GetSetting")
             End Try
+            ' Read hands back DefaultValue itself for an absent value, and that is returned as given.
             ' Decrypt runs outside the Try, so its exceptions reach the caller without being
             ' wrapped by CreateException.
+            If strReturn Is DefaultValue Then Return DefaultValue
             Return MyBase.Decrypt(strReturn)
         End Function
         ''' <summary>
@@ -193,6 +195,11 @@ Namespace Configuration.Providers
                 CreateRegistryObject()
 
                 objKey = mReg.OpenKey(ConfigurationProvider.Location)
+                If (objKey Is Nothing) Then
+                    Throw CreateException(Nothing, "Attempt to open key '" & _
+                                          ConfigurationProvider.Location & _
+                                          "' has failed in the SaveAllSettings Method", CLASS_NAME, "SaveAllSettings")
+                End If
 
                 For Each dr In ds.Tables(0).Rows
                     strKey = dr("Key").ToString

@@ -38,8 +38,8 @@ Namespace Configuration.Providers
                     ' A matching element must have a value attribute.
                     strReturn = oNode.Attributes("value").Value
                 End If
-                'ENCRYPT-DECRYPT
-                If (strReturn <> "") Then
+                'ENCRYPT-DECRYPT the stored value; DefaultValue is returned as given
+                If (strReturn <> "") AndAlso Not (oNode Is Nothing) Then
                     strReturn = Decrypt(strReturn)
                 End If
             Catch ex As Exception
@@ -79,8 +79,8 @@ Namespace Configuration.Providers
 
                     For intCtr = 0 To (ndList.Count - 1)
                         'Get the Key and Value
-                        strKey = ndList.Item(intCtr).Attributes.Item(0).Value.Trim
-                        strValue = ndList.Item(intCtr).Attributes.Item(1).Value.Trim
+                        strKey = ndList.Item(intCtr).Attributes("key").Value.Trim
+                        strValue = ndList.Item(intCtr).Attributes("value").Value.Trim
                         'Create an Empty Row
                         dr = ds.Tables(0).NewRow
                         dr("Key") = strKey
