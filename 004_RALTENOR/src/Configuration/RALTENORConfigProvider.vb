@@ -178,7 +178,6 @@ Namespace Configuration
                 If Not mstrXPath.EndsWith("/") Then
                     mstrXPath = mstrXPath & "/"
                 End If
-                mstrXPath = mstrXPath.Replace("\", "/")
             End Set
         End Property
 
