@@ -29,35 +29,35 @@ Public Class CSVOutput
 
             '2. Process each reading and append to CSV file
             Dim ReadingValues As New List(Of String)
-            Dim SelectedItem As System.Windows.Forms.ListViewItem
-            Dim BloodPressure() As String
-            Dim Risk() As String
+            Dim ReadingItem As System.Windows.Forms.ListViewItem
+            Dim TimeParts() As String
+            Dim SysDia() As String
             ' Sub-item 2 is split at "(". For example, "Morning (8:15 AM)" gives the time of day
             ' "Morning" and the time "8:15 AM". Without a "(" the index fails and nothing is written.
-            For Each SelectedItem In LstView.Items
+            For Each ReadingItem In LstView.Items
 
-                ReadingValues.Add(SelectedItem.Text) 'risk level
-                ReadingValues.Add(SelectedItem.SubItems(1).Text) 'date
+                ReadingValues.Add(ReadingItem.Text) 'risk level
+                ReadingValues.Add(ReadingItem.SubItems(1).Text) 'date
                 'time
                 'times of day
-                BloodPressure = SelectedItem.SubItems(2).Text.Split(New Char() {"("})
+                TimeParts = ReadingItem.SubItems(2).Text.Split(New Char() {"("})
                 'remove the closing bracket from time
-                ReadingValues.Add(BloodPressure(1).Replace(")", "").Trim)
+                ReadingValues.Add(TimeParts(1).Replace(")", "").Trim)
                 'time of day
-                ReadingValues.Add(BloodPressure(0).Trim)
+                ReadingValues.Add(TimeParts(0).Trim)
                 'bp
-                Dim Readings As String = SelectedItem.SubItems(3).Text
+                Dim Readings As String = ReadingItem.SubItems(3).Text
                 ' Readings must be "systolic/diastolic", e.g. "120/80". Without a "/" the export
                 ' stops here.
-                Risk = Readings.Split("/")
-                ReadingValues.Add(Risk(0)) 'systolic
-                ReadingValues.Add(Risk(1)) 'diastolic
+                SysDia = Readings.Split("/")
+                ReadingValues.Add(SysDia(0)) 'systolic
+                ReadingValues.Add(SysDia(1)) 'diastolic
                 'pulse
-                ReadingValues.Add(SelectedItem.SubItems(4).Text)
+                ReadingValues.Add(ReadingItem.SubItems(4).Text)
                 'arm
-                ReadingValues.Add(SelectedItem.SubItems(5).Text)
+                ReadingValues.Add(ReadingItem.SubItems(5).Text)
                 'notes, quoted when they hold a comma or a quote
-                Dim Notes As String = SelectedItem.SubItems(6).Text
+                Dim Notes As String = ReadingItem.SubItems(6).Text
                 If Notes.IndexOfAny(New Char() {",", """"}) >= 0 Then Notes = """" & Notes.Replace("""", """""") & """"
                 ReadingValues.Add(Notes)
                 'write the reading to CSV file

@@ -89,7 +89,7 @@ Public Class ReportOptions
         Rpt.ThirtyDayBP = mThirtyDayBP
         Rpt.ThirtyDayPulse = mThirtyDayPulse
         Rpt.NintyDayBP = mNintyDayBP
-        Rpt.mNintyDayPulse = mNintyDayPulse
+        Rpt.NintyDayPulse = mNintyDayPulse
         Rpt.BPStatus = mBPStatus
         BPStudyList.Add(Rpt)
         Return BPStudyList
@@ -109,7 +109,7 @@ Public Class ReportOptions
             .XrMinDia.Text = BPAvg.MinDiastolic(mId)
             .XrMinHR.Text = BPAvg.MinHR(mId)
             .XrMinMap.Text = BPAvg.MinMAP(mId)
-            .XrAvgSys.Text = BPAvg.SystoicAvg(mId)
+            .XrAvgSys.Text = BPAvg.SystolicAvg(mId)
             .XrAvgDia.Text = BPAvg.DiastolicAvg(mId)
             .XrAvgHR.Text = BPAvg.HeartRateAvg(mId)
             .XrAvgMap.Text = BPAvg.MapAvg(mId)
@@ -534,8 +534,7 @@ Public Class ReportOptions
             Dim UserInfo As New cUserItems
             Dim DateX As New DateTime(MinYear, MinMonth, MinDay)
             Dim CountryLanguage As New Globalization.CultureInfo(UserInfo.GetCountryLang(mId))
-            Dim NewMnDtX As DateTime = DateTime.Parse(DateX.ToString("d", CountryLanguage), CountryLanguage)
-            Return NewMnDtX
+            Return DateTime.Parse(DateX.ToString("d", CountryLanguage), CountryLanguage)
         Catch ex As Exception
             MessageBox.Show("Invalid date format. " & ex.Message, "Date Fomat Error!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return Nothing
@@ -551,8 +550,7 @@ Public Class ReportOptions
             Dim UserInfo As New cUserItems
             Dim DateX As New DateTime(MaxYear, MaxMonth, MaxDay)
             Dim CountryLanguage As New Globalization.CultureInfo(UserInfo.GetCountryLang(mId))
-            Dim NewMxDtX As DateTime = DateTime.Parse(DateX.ToString("d", CountryLanguage), CountryLanguage)
-            Return NewMxDtX
+            Return DateTime.Parse(DateX.ToString("d", CountryLanguage), CountryLanguage)
         Catch ex As Exception
             MessageBox.Show("Invalid date format. " & ex.Message, "Date Fomat Error!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return Nothing
@@ -581,8 +579,7 @@ Public Class ReportOptions
         For Each AvgX As cBPAverages In BPAvgs.GraphNonCurrentTrackerDates(mId, MinDate, MaxDate)
             ' Only year, month and day are kept, so several readings on one day plot at the same
             ' X.
-            Dim IncrementX As New DateTime(AvgX.Year, AvgX.Month, AvgX.Day)
-            Dim DateX As DateTime = IncrementX
+            Dim DateX As New DateTime(AvgX.Year, AvgX.Month, AvgX.Day)
             Systolic.Points.AddXY(DateX.ToOADate, AvgX.Systolic)
         Next
     End Sub
@@ -605,8 +602,7 @@ Public Class ReportOptions
         Diastolic.XValueType = ChartValueType.Date    'need this if values are dates
         BPRpt.Chart1.Series.Add(Diastolic)
         For Each AvgX As cBPAverages In BPAvgs.GraphNonCurrentTrackerDates(mId, MinDate, MaxDate)
-            Dim IncrementX As New DateTime(AvgX.Year, AvgX.Month, AvgX.Day)
-            Dim DateX As DateTime = IncrementX
+            Dim DateX As New DateTime(AvgX.Year, AvgX.Month, AvgX.Day)
             Diastolic.Points.AddXY(DateX.ToOADate, AvgX.Diastolic)
         Next
     End Sub

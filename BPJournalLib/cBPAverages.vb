@@ -98,7 +98,7 @@ Public Class cBPAverages
     ''' with the month.
     ''' </summary>
     Public Function ThirtyDayAvgSystolic(ByVal Id As Integer) As Double
-        Dim dGoBackOneMonth As Date = CDate(Convert.ToDateTime(Today.ToShortDateString()))
+        Dim dGoBackOneMonth As Date = Convert.ToDateTime(Today.ToShortDateString())
         dGoBackOneMonth = dGoBackOneMonth.AddMonths(-1)
 
         Dim allEvents = (From events In XDocument.Load(Application.StartupPath & AppConfig.BPReadingsConnection).Descendants("{urn:BPJ:Readings}Reading") _
@@ -120,7 +120,7 @@ Public Class cBPAverages
     ''' Diastolic version of ThirtyDayAvgSystolic, with the same calendar-month cutoff.
     ''' </summary>
     Public Function ThirtyDayAvgDiastolic(ByVal Id As Integer) As Double
-        Dim dGoBackOneMonth As Date = CDate(Convert.ToDateTime(Today.ToShortDateString()))
+        Dim dGoBackOneMonth As Date = Convert.ToDateTime(Today.ToShortDateString())
         dGoBackOneMonth = dGoBackOneMonth.AddMonths(-1)
 
         Dim allEvents = (From events In XDocument.Load(Application.StartupPath & AppConfig.BPReadingsConnection).Descendants("{urn:BPJ:Readings}Reading") _
@@ -142,7 +142,7 @@ Public Class cBPAverages
     ''' Pulse version of ThirtyDayAvgSystolic, with the same calendar-month cutoff.
     ''' </summary>
     Public Function ThirtyDayAvgPulse(ByVal Id As Integer) As Double
-        Dim dGoBackOneMonth As Date = CDate(Convert.ToDateTime(Today.ToShortDateString()))
+        Dim dGoBackOneMonth As Date = Convert.ToDateTime(Today.ToShortDateString())
         dGoBackOneMonth = dGoBackOneMonth.AddMonths(-1)
 
         Dim allEvents = (From events In XDocument.Load(Application.StartupPath & AppConfig.BPReadingsConnection).Descendants("{urn:BPJ:Readings}Reading") _
@@ -166,7 +166,7 @@ Public Class cBPAverages
     ''' February, so the window spans about 89 to 92 days.
     ''' </summary>
     Public Function NintyDayAvgSystolic(ByVal Id As Integer) As Double
-        Dim dGoBackThreeMonths As Date = CDate(Convert.ToDateTime(Today.ToShortDateString()))
+        Dim dGoBackThreeMonths As Date = Convert.ToDateTime(Today.ToShortDateString())
         dGoBackThreeMonths = dGoBackThreeMonths.AddMonths(-3)
 
         Dim allEvents = (From events In XDocument.Load(Application.StartupPath & AppConfig.BPReadingsConnection).Descendants("{urn:BPJ:Readings}Reading") _
@@ -188,7 +188,7 @@ Public Class cBPAverages
     ''' Diastolic version of NintyDayAvgSystolic.
     ''' </summary>
     Public Function NintyDayAvgDiastolic(ByVal Id As Integer) As Double
-        Dim dGoBackThreeMonths As Date = CDate(Convert.ToDateTime(Today.ToShortDateString()))
+        Dim dGoBackThreeMonths As Date = Convert.ToDateTime(Today.ToShortDateString())
         dGoBackThreeMonths = dGoBackThreeMonths.AddMonths(-3)
 
         Dim allEvents = (From events In XDocument.Load(Application.StartupPath & AppConfig.BPReadingsConnection).Descendants("{urn:BPJ:Readings}Reading") _
@@ -210,7 +210,7 @@ Public Class cBPAverages
     ''' Pulse version of NintyDayAvgSystolic.
     ''' </summary>
     Public Function NintyDayAvgPulse(ByVal Id As Integer) As Double
-        Dim dGoBackThreeMonths As Date = CDate(Convert.ToDateTime(Today.ToShortDateString()))
+        Dim dGoBackThreeMonths As Date = Convert.ToDateTime(Today.ToShortDateString())
         dGoBackThreeMonths = dGoBackThreeMonths.AddMonths(-3)
 
         Dim allEvents = (From events In XDocument.Load(Application.StartupPath & AppConfig.BPReadingsConnection).Descendants("{urn:BPJ:Readings}Reading") _
@@ -247,7 +247,7 @@ Public Class cBPAverages
         ' The three addends are already whole numbers, so storing their Double sum in an Integer
         ' loses nothing.
         sums = SevenDayAvgSystolic(Id) + ThirtyDayAvgSystolic(Id) + NintyDayAvgSystolic(Id)
-        Return Math.Round(Average(CInt(sums), 3))
+        Return Math.Round(Average(sums, 3))
     End Function
     ''' <summary>
     ''' Maps the blended systolic figure from BPStudyAverages to a label. Returns Nothing if loading
@@ -287,7 +287,7 @@ Public Class cBPAverages
     ''' <summary>
     ''' Highest systolic across all of this user's readings, with no date limit. Enumerable.Max
     ''' throws InvalidOperationException on an empty sequence, so an Id with no readings throws here
-    ''' instead of returning 0. That carries through to MaxMAP, MapAvg and SystoicAvg.
+    ''' instead of returning 0. That carries through to MaxMAP, MapAvg and SystolicAvg.
     ''' </summary>
     Public Function MaxSystolic(ByVal Id As Integer) As Integer
         Dim xDoc = XDocument.Load(Application.StartupPath & AppConfig.BPReadingsConnection)
@@ -295,8 +295,7 @@ Public Class cBPAverages
                            Where events.<ID>.Value = Id _
                           Select CInt(events.<Systolic>.Value)
 
-        Dim Maximum As Integer = allEvents.Max()
-        Return Maximum
+        Return allEvents.Max()
     End Function
     ''' <summary>
     ''' Highest diastolic over all dates; throws when the Id has no readings.
@@ -307,8 +306,7 @@ Public Class cBPAverages
                            Where events.<ID>.Value = Id _
                           Select CInt(events.<Diastolic>.Value)
 
-        Dim Maximum As Integer = allEvents.Max()
-        Return Maximum
+        Return allEvents.Max()
     End Function
     ''' <summary>
     ''' Highest pulse over all dates; throws when the Id has no readings.
@@ -319,8 +317,7 @@ Public Class cBPAverages
                            Where events.<ID>.Value = Id _
                           Select CInt(events.<Pulse>.Value)
 
-        Dim Maximum As Integer = allEvents.Max()
-        Return Maximum
+        Return allEvents.Max()
     End Function
     ''' <summary>
     ''' Mean arterial pressure as (2 × diastolic + systolic) / 3, rounded to one decimal. The
@@ -339,8 +336,7 @@ Public Class cBPAverages
                            Where events.<ID>.Value = Id _
                           Select CInt(events.<Systolic>.Value)
 
-        Dim Min As Integer = allEvents.Min()
-        Return Min
+        Return allEvents.Min()
     End Function
     ''' <summary>
     ''' Lowest diastolic over all dates; throws when the Id has no readings.
@@ -351,8 +347,7 @@ Public Class cBPAverages
                            Where events.<ID>.Value = Id _
                           Select CInt(events.<Diastolic>.Value)
 
-        Dim Min As Integer = allEvents.Min()
-        Return Min
+        Return allEvents.Min()
     End Function
     ''' <summary>
     ''' Lowest pulse over all dates; throws when the Id has no readings.
@@ -363,8 +358,7 @@ Public Class cBPAverages
                            Where events.<ID>.Value = Id _
                           Select CInt(events.<Pulse>.Value)
 
-        Dim Min As Integer = allEvents.Min()
-        Return Min
+        Return allEvents.Min()
     End Function
     ''' <summary>
     ''' Same formula as MaxMAP but from the lowest values. The one-decimal result is then converted
@@ -379,7 +373,7 @@ Public Class cBPAverages
     ''' AllSystolicAvg). Example: (151 + 110) / 2 = 130.5, which rounds half to even to 130. Throws
     ''' when the user has no readings.
     ''' </summary>
-    Public Function SystoicAvg(ByVal Id As Integer) As Integer
+    Public Function SystolicAvg(ByVal Id As Integer) As Integer
         Return CInt(Math.Round((MaxSystolic(Id) + MinSystolic(Id)) / 2))
     End Function
     ''' <summary>
@@ -1008,7 +1002,6 @@ Public Class cBPAverages
     ''' </summary>
     Public Function GraphNonCurrentTrackerDates(ByVal Id As Integer, ByVal MinDate As Date, ByVal MaxDate As Date) As List(Of cBPAverages)
 
-        Dim objUserItems As New cUserItems
         Dim dates As List(Of cBPAverages) = New List(Of cBPAverages)
         Dim dxml = XDocument.Load(Application.StartupPath & AppConfig.BPReadingsConnection)
         Dim allEvents = From ev In dxml.Descendants("{urn:BPJ:Readings}Reading") _

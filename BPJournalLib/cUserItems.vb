@@ -281,16 +281,13 @@ Public Class cUserItems
     ''' effect.
     ''' </summary>
     Private Function NewUserID() As Integer
-        Dim CountItems As Integer
         ' Application.StartupPath has no trailing separator, so the configured file path is
         ' appended as given and must start with one.
         Dim xmlCount As XDocument = XDocument.Load(Application.StartupPath & AppConfig.UsersConnection)
         Dim countQuery = From item In xmlCount.Descendants("{urn:BPJ:Users}User")
                          Select item
-        CountItems = countQuery.Count() + 1
-
-        mID = CountItems
-        Return countQuery.Count + 1
+        mID = countQuery.Count() + 1
+        Return mID
     End Function
 
     Public Function UsersCount() As Integer
@@ -595,8 +592,7 @@ Public Class cUserItems
             Dim userQuery = From item In xmlData.Descendants("{urn:BPJ:Users}User")
                             Where item.Elements("{urn:BPJ:Users}ID").Value = Id
                             Select item.Elements("{urn:BPJ:Users}CountryLanguage").Value
-            Dim user As String = userQuery.FirstOrDefault
-            Return user
+            Return userQuery.FirstOrDefault
         Catch ex As Exception
             MessageBox.Show("Could not retrieve country's language. " & ex.Message, "Retrieving Country/Language Error!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return Nothing

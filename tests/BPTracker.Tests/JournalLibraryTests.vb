@@ -147,7 +147,7 @@ Public Class JournalLibraryTests
         Dim a As New cBPAverages
         Assert.Equal("160 100 80 120", a.MaxSystolic(1) & " " & a.MaxDiastolic(1) & " " & a.MaxHR(1) & " " & a.MaxMAP(1))
         Assert.Equal("120 80 60 93", a.MinSystolic(1) & " " & a.MinDiastolic(1) & " " & a.MinHR(1) & " " & a.MinMAP(1))
-        Assert.Equal("140 90 70 106.5", a.SystoicAvg(1) & " " & a.DiastolicAvg(1) & " " & a.HeartRateAvg(1) & " " & a.MapAvg(1))
+        Assert.Equal("140 90 70 106.5", a.SystolicAvg(1) & " " & a.DiastolicAvg(1) & " " & a.HeartRateAvg(1) & " " & a.MapAvg(1))
         Assert.Throws(Of InvalidOperationException)(Function() a.MaxSystolic(9))
     End Sub
 
