@@ -140,22 +140,22 @@ Namespace Cryptography.Symmetric
             ' Methods used to load the Provider Class dynamically at runtime
             Dim asm As Reflection.Assembly
             Dim prov As RALTENORSymmetricProvider = Nothing
-            Dim ex As RALTENORSymmetricException
+            Dim symEx As RALTENORSymmetricException
             'Load Assembly from the Config Provider Record
             Try
                 asm = Reflection.Assembly.Load(cp.Assembly)
                 ' Create Class as Object and Return it
                 prov = CType(asm.CreateInstance(cp.Type), RALTENORSymmetricProvider)
                 prov.ConfigurationProvider = cp
-            Catch exx As Exception
+            Catch ex As Exception
                 ' Bad Assembly Path
-                ex = CreateException(exx, _
+                symEx = CreateException(ex, _
                    "You are trying to use the provider '" & cp.Type & "' that you have not referenced " & _
                    "in this project, is not in the current directory, or is not in the Global Assembly Cache (GAC). " & _
                    "Make sure you have set a reference to this provider DLL, or placed it into the current " & _
                    "directory or the GAC, before you attempt to use it.", _
                    "RALTENORSymmetricManager", "InitProvider", cp)
-                Throw ex
+                Throw symEx
             End Try
             Return prov
         End Function
@@ -163,12 +163,12 @@ Namespace Cryptography.Symmetric
         Private Shared Function CreateException(ByVal ex As Exception, _
                ByVal Msg As String, ByVal ClassName As String, _
                ByVal MethodName As String, ByVal Config As RALTENORSymmetricConfigProvider) As RALTENORSymmetricException
-            Dim sdbe As New RALTENORSymmetricException(Msg, ex)
-            sdbe.ClassName = ClassName
-            sdbe.MethodName = MethodName
-            sdbe.Provider = Nothing
-            sdbe.ConfigProvider = Config
-            Return sdbe
+            Dim symEx As New RALTENORSymmetricException(Msg, ex)
+            symEx.ClassName = ClassName
+            symEx.MethodName = MethodName
+            symEx.Provider = Nothing
+            symEx.ConfigProvider = Config
+            Return symEx
         End Function
 
     End Class

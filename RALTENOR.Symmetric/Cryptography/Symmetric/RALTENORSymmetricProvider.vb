@@ -85,33 +85,33 @@ Namespace Cryptography.Symmetric
         End Property
 
         Public Overridable Function Encrypt() As String
-            Dim outputBuffer() As Byte
+            Dim inputBuffer() As Byte
             Dim transform As ICryptoTransform = Nothing
             Dim memStream As MemoryStream = Nothing
             Dim cryptStream As CryptoStream = Nothing
             Try
                 transform = msym.CreateEncryptor(msym.Key, _
                                                  msym.IV)
-                outputBuffer = Encoding.UTF8.GetBytes(mstrOriginalString)
+                inputBuffer = Encoding.UTF8.GetBytes(mstrOriginalString)
 
                 memStream = New MemoryStream
                 cryptStream = New CryptoStream( _
                                     memStream, _
                                     transform, _
                                     CryptoStreamMode.Write)
-                cryptStream.Write(outputBuffer, 0, outputBuffer.Length)
+                cryptStream.Write(inputBuffer, 0, inputBuffer.Length)
                 cryptStream.FlushFinalBlock()
                 cryptStream.Close()
 
                 mstrEncryptedString = Convert.ToBase64String(memStream.ToArray())
                 memStream.Close()
             Catch ex As Exception
-                Dim sdbEx As RALTENORSymmetricException
-                sdbEx = CreateException(ex, _
+                Dim symEx As RALTENORSymmetricException
+                symEx = CreateException(ex, _
                     "Exception in RALTENORSymmetricProvider.Encrypt Method", _
                     CLASS_NAME, _
                     "Encrypt")
-                Throw sdbEx
+                Throw symEx
             Finally
                 If cryptStream Is Nothing = False Then cryptStream.Dispose()
                 If memStream Is Nothing = False Then memStream.Dispose()
@@ -125,32 +125,32 @@ Namespace Cryptography.Symmetric
         End Function
 
         Public Overridable Function Decrypt() As String
-            Dim outputBuffer() As Byte
+            Dim inputBuffer() As Byte
             Dim transform As ICryptoTransform = Nothing
             Dim memStream As MemoryStream = Nothing
             Dim cryptStream As CryptoStream = Nothing
             Try
                 transform = msym.CreateDecryptor(msym.Key, _
                                                  msym.IV)
-                outputBuffer = Convert.FromBase64String(mstrEncryptedString)
+                inputBuffer = Convert.FromBase64String(mstrEncryptedString)
 
                 memStream = New MemoryStream
                 cryptStream = New CryptoStream(memStream, _
                             transform, _
                             CryptoStreamMode.Write)
-                cryptStream.Write(outputBuffer, 0, outputBuffer.Length)
+                cryptStream.Write(inputBuffer, 0, inputBuffer.Length)
                 cryptStream.FlushFinalBlock()
                 cryptStream.Close()
 
                 mstrOriginalString = Encoding.UTF8.GetString(memStream.ToArray())
                 memStream.Close()
             Catch ex As Exception
-                Dim sdbEx As RALTENORSymmetricException
-                sdbEx = CreateException(ex, _
+                Dim symEx As RALTENORSymmetricException
+                symEx = CreateException(ex, _
                         "Exception in RALTENORSymmetricProvider.Decrypt Method", _
                         CLASS_NAME, _
                         "Decrypt")
-                Throw sdbEx
+                Throw symEx
             Finally
                 If cryptStream Is Nothing = False Then cryptStream.Dispose()
                 If memStream Is Nothing = False Then memStream.Dispose()
@@ -177,11 +177,11 @@ Namespace Cryptography.Symmetric
                            ByVal Msg As String, _
                            ByVal ClassName As String, _
                            ByVal MethodName As String) As RALTENORSymmetricException
-            Dim sdbe As New RALTENORSymmetricException(Msg, ex)
-            sdbe.ClassName = ClassName
-            sdbe.MethodName = MethodName
-            sdbe.Provider = Me
-            Return sdbe
+            Dim symEx As New RALTENORSymmetricException(Msg, ex)
+            symEx.ClassName = ClassName
+            symEx.MethodName = MethodName
+            symEx.Provider = Me
+            Return symEx
         End Function
 
     End Class
