@@ -27,7 +27,7 @@ Namespace Cryptography.Configuration
     '''    '    <clear/>
     '''    '    <add 
     '''    '      providerName="SQL2005Provider"
-    '''    '      typs="YourCompany.Cryptography.KeyManagement.RALTENORKeyMgmtProviders.SQL2005Provider"
+    '''    '      type="YourCompany.Cryptography.KeyManagement.RALTENORKeyMgmtProviders.SQL2005Provider"
     '''    '      assembly="RALTENORKeyMgmtProviders"
     '''    '      PublicLocation="Store=MY;Name=RALTENORKeystore;Location=LocalMachine;KeyName=RALTENORKey;Path=/RALTENORKeys/RALTENORKey/Public"
     '''    '      PrivateLocation="Store=MY;Name=RALTENORKeystore;Location=LocalMachine;KeyName=RALTENORKey;Path=/RALTENORKeys/RALTENORKey/Private"

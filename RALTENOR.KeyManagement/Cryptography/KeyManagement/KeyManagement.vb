@@ -357,14 +357,14 @@ Namespace Cryptography.KeyManagement
                 ' Every failure in the Try, whatever its cause, is rethrown with this message and
                 ' the original exception as InnerException. cp is attached so the exception text
                 ' lists the configured assembly and type.
-                Dim mm As RALTENORKeyMgmtException
-                mm = CreateException(ex, "You are trying to use the provider '" & cp.Type & _
+                Dim keyEx As RALTENORKeyMgmtException
+                keyEx = CreateException(ex, "You are trying to use the provider '" & cp.Type & _
                     "' that you have not referenced in this project, is not " & _
                     "in the current directory, or is not in the Global Assembly Cache (GAC). Make " & _
                     "sure you have set a reference to this provider DLL, " & _
                     "or placed it into the current directory or the GAC, before you attempt " & _
                     "to use it.", "RALTENORConfigManager", "InitProvider", cp)
-                Throw mm
+                Throw keyEx
             End Try
 
             Return prov
@@ -381,17 +381,17 @@ Namespace Cryptography.KeyManagement
                                                 ByVal MethodName As String, _
                                                 ByVal Config As RALTENORKeyMgmtConfigProvider) As RALTENORKeyMgmtException
 
-            Dim eh As New RALTENORKeyMgmtException(Msg, ex)
+            Dim keyEx As New RALTENORKeyMgmtException(Msg, ex)
 
             ' Fill with information about this class and this method
-            eh.ClassName = ClassName
-            eh.MethodName = MethodName
+            keyEx.ClassName = ClassName
+            keyEx.MethodName = MethodName
             ' No provider exists yet at this point, so the configuration element is attached
             ' directly for ToString to list.
-            eh.Provider = Nothing
-            eh.ConfigProvider = Config
+            keyEx.Provider = Nothing
+            keyEx.ConfigProvider = Config
 
-            Return eh
+            Return keyEx
 
         End Function
 
@@ -769,10 +769,10 @@ Namespace Cryptography.KeyManagement
 
             Catch ex As Exception
 
-                Dim mm As RALTENORKeyMgmtException
-                mm = CreateException(ex, "Exception in RALTENORKeyMgmtProvider.SymmetricKeysExtract", _
+                Dim keyEx As RALTENORKeyMgmtException
+                keyEx = CreateException(ex, "Exception in RALTENORKeyMgmtProvider.SymmetricKeysExtract", _
                                      CLASS_NAME, "SymmetricKeysExtract")
-                Throw mm
+                Throw keyEx
 
             End Try
 
@@ -826,9 +826,9 @@ Namespace Cryptography.KeyManagement
                 strDecrypt = mdp.Decrypt(Value)
 
             Catch ex As Exception
-                Dim mm As RALTENORKeyMgmtException
-                mm = CreateException(ex, "Exception in RALTENORKeyMgmtProvider.DecryptAllText", CLASS_NAME, "DecryptAllText")
-                Throw mm
+                Dim keyEx As RALTENORKeyMgmtException
+                keyEx = CreateException(ex, "Exception in RALTENORKeyMgmtProvider.DecryptAllText", CLASS_NAME, "DecryptAllText")
+                Throw keyEx
             End Try
 
             Return strDecrypt
@@ -853,9 +853,9 @@ Namespace Cryptography.KeyManagement
                 strEncrypt = mdp.Encrypt(Value)
 
             Catch ex As Exception
-                Dim mm As RALTENORKeyMgmtException
-                mm = CreateException(ex, "Exception in RALTENORKeyMgmtProvider.EncryptAllText", CLASS_NAME, "EncryptAllText")
-                Throw mm
+                Dim keyEx As RALTENORKeyMgmtException
+                keyEx = CreateException(ex, "Exception in RALTENORKeyMgmtProvider.EncryptAllText", CLASS_NAME, "EncryptAllText")
+                Throw keyEx
             End Try
 
             Return strEncrypt
@@ -882,17 +882,17 @@ Namespace Cryptography.KeyManagement
                                                      ByVal ClassName As String, _
                                                      ByVal MethodName As String) As RALTENORKeyMgmtException
 
-            Dim eh As New RALTENORKeyMgmtException(Msg, ex)
+            Dim keyEx As New RALTENORKeyMgmtException(Msg, ex)
 
             ' Fill with information about this class and this method
-            eh.ClassName = ClassName
-            eh.MethodName = MethodName
+            keyEx.ClassName = ClassName
+            keyEx.MethodName = MethodName
             ' Assigning Me also copies this provider's ConfigurationProvider into the exception
             ' through the Provider setter. ToString then lists the provider details, the
             ' application name and the extra attributes.
-            eh.Provider = Me
+            keyEx.Provider = Me
 
-            Return eh
+            Return keyEx
 
         End Function
 

@@ -60,9 +60,9 @@ Namespace Cryptography.Providers
 				strKey = oStreamReader.ReadToEnd()
 
 			Catch ex As Exception
-				Dim ex2 As RALTENOR.RALTENORKeyMgmtException
-				ex2 = CreateException(ex, "Exception in RALTENORKeyMgmtIsolatedStorage.ReadAllLines", CLASS_NAME, "SymmetricKeysExtract")
-				Throw ex2
+				Dim keyEx As RALTENOR.RALTENORKeyMgmtException
+				keyEx = CreateException(ex, "Exception in RALTENORKeyMgmtIsolatedStorage.ReadAllLines", CLASS_NAME, "SymmetricKeysExtract")
+				Throw keyEx
 
 			Finally
 				If Not (oStreamReader Is Nothing) Then
@@ -84,11 +84,10 @@ Namespace Cryptography.Providers
 
 #End Region
 
-#Region " WriteAllLines "
+#Region " WriteAllText "
 		Protected Overridable Sub WriteAllText(ByVal FileName As String, ByVal Value As String)
 			Dim ISFile As IsolatedStorageFile = Nothing
 			Dim ISStream As IsolatedStorageFileStream = Nothing
-			Dim strKey As String = String.Empty
 			Dim oStreamWriter As StreamWriter = Nothing
 
 			'Build a filename for the isolated storage file
@@ -106,9 +105,9 @@ Namespace Cryptography.Providers
 				oStreamWriter.Write(Value)
 
 			Catch ex As Exception
-				Dim ex2 As RALTENOR.RALTENORKeyMgmtException
-				ex2 = CreateException(ex, "Exception in RALTENORKeyMgmtIsolatedStorage.ReadAllLines", CLASS_NAME, "SymmetricKeysExtract")
-				Throw ex2
+				Dim keyEx As RALTENOR.RALTENORKeyMgmtException
+				keyEx = CreateException(ex, "Exception in RALTENORKeyMgmtIsolatedStorage.ReadAllLines", CLASS_NAME, "SymmetricKeysExtract")
+				Throw keyEx
 
 			Finally
 				' Closing the writer flushes its buffer; without it the text may never reach the
