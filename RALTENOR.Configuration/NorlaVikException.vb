@@ -65,12 +65,12 @@ Public Class NorlaVikException
     ''' </summary>
     Public Overrides Function ToString() As String
         Dim sb As New StringBuilder(1024)
-        Dim strX As String = String.Empty
+        Dim strException As String = String.Empty
         If Not Me.InnerException Is Nothing Then
-            strX = Me.InnerException.Message & System.Environment.NewLine
+            strException = Me.InnerException.Message & System.Environment.NewLine
         End If
-        strX += Me.Message
-        sb.Append("Exception: " & strX & System.Environment.NewLine)
+        strException += Me.Message
+        sb.Append("Exception: " & strException & System.Environment.NewLine)
 
         sb.Append("Class: " & Me.ClassName & System.Environment.NewLine)
         sb.Append("Method: " & Me.MethodName & System.Environment.NewLine)

@@ -213,38 +213,38 @@ Namespace Configuration
         ''' <param name="cp">RALTENORConfigConfigProvider</param>
         ''' <returns>RALTENORConfigProvider</returns>
         Public Shared Function InitProvider(ByVal cp As Configuration.RALTENORConfigConfigProvider) As RALTENORConfigProvider
-            Dim xProviderAssembly As System.Reflection.Assembly
-            Dim xProvider As RALTENORConfigProvider = Nothing
+            Dim assem As System.Reflection.Assembly
+            Dim prov As RALTENORConfigProvider = Nothing
 
             Try
                 'Load Provider Assembly
-                xProviderAssembly = System.Reflection.Assembly.Load(cp.Assembly)
+                assem = System.Reflection.Assembly.Load(cp.Assembly)
                 ' CreateInstance returns Nothing when the type is not found. The next line then
                 ' throws and the Catch below wraps it. A type that does not inherit
                 ' RALTENORConfigProvider fails the cast and is wrapped the same way.
-                xProvider = CType(xProviderAssembly.CreateInstance(cp.Type), RALTENORConfigProvider)
-                xProvider.ConfigurationProvider = cp
+                prov = CType(assem.CreateInstance(cp.Type), RALTENORConfigProvider)
+                prov.ConfigurationProvider = cp
                 ' The provider gets the config element's own collection of extra attributes, not a
                 ' copy.
-                xProvider.Attributes = cp.ExtraAttributesCollection
+                prov.Attributes = cp.ExtraAttributesCollection
                 'Set the Cryptography Flag
                 If ConfigurationProviders Is Nothing OrElse ConfigurationProviders.SymmetricProvider.Trim() = "" Then
-                    xProvider.UseCrypto = False
+                    prov.UseCrypto = False
                 Else
-                    xProvider.UseCrypto = True
+                    prov.UseCrypto = True
                 End If
             Catch ex As Exception
                 ' Every failure in this block gets this same message. The original exception is
                 ' kept as InnerException.
-                Dim iex As NorlaVikException = CreateException(ex, "You are trying to use the provider '" & _
+                Dim configEx As NorlaVikException = CreateException(ex, "You are trying to use the provider '" & _
                           cp.Type & "' that you have not referenced in this project, is not in the " & _
                           "current directory, or is not in the Global Assembly Cache (GAC). Make sure you have " & _
                           "set a reference to this provider DLL, or placed it into the current directory or the GAC, " & _
                           "before you attempt to use it.", _
                           "RALTENORConfigManager", "InitProvider", cp)
-                Throw iex
+                Throw configEx
             End Try
-            Return xProvider
+            Return prov
         End Function
 
         Private Shared Function CreateException( _

@@ -361,9 +361,8 @@ Namespace Configuration
         ''' <param name="Value">String</param>
         ''' <returns>String</returns>
         Public Overridable Function Decrypt(ByVal Value As String) As String
-            Dim strValue As String = String.Empty
+            Dim strValue As String = Value
 
-            strValue = Value
             'Decrypt if crypto is used
             If mboolUseCrypto Then
                 InitCryptoObject()
@@ -381,9 +380,8 @@ Namespace Configuration
         ''' <param name="Value">String</param>
         ''' <returns>String</returns>
         Public Overridable Function Encrypt(ByVal Value As String) As String
-            Dim strValue As String = String.Empty
+            Dim strValue As String = Value
 
-            strValue = Value
             'Encrypt if crypto is used
             If mboolUseCrypto Then
                 InitCryptoObject()

@@ -65,9 +65,7 @@ Namespace Configuration.Configuration
         ''' Entries are keyed by providerName.
         ''' </summary>
         Protected Overloads Overrides Function GetElementKey(ByVal element As System.Configuration.ConfigurationElement) As Object
-            Dim p As RALTENORConfigConfigProvider
-            p = CType(element, RALTENORConfigConfigProvider)
-            Return p.ProviderName
+            Return CType(element, RALTENORConfigConfigProvider).ProviderName
         End Function
 
         ''' <summary>

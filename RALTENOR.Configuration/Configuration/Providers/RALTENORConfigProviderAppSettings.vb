@@ -10,30 +10,22 @@ Namespace Configuration.Providers
     Public Class RALTENORConfigProviderAppSettings
         Inherits RALTENORConfigProvider
 
-        Private mstrXPath As String
-
         Public Sub New()
             MyBase.New()
-            ' The trailing slash lets a step such as add[@key='Timeout'] be appended to form a
-            ' full path.
-            mstrXPath = "/configuration/appSettings/"
         End Sub
 
         Public Overrides Function GetSetting(ByVal key As String, ByVal DefaultValue As String) As String
             Dim strSetting As String
-            Dim strValue As String
 
             ' A missing key gives Nothing, and DefaultValue is used instead.
             strSetting = ConfigurationManager.AppSettings(key)
 
             If strSetting Is Nothing Then
                 Return DefaultValue
-            Else
-                strValue = strSetting
             End If
 
             ' Only a stored value goes through Decrypt; DefaultValue is returned as given.
-            Return Decrypt(strValue)
+            Return Decrypt(strSetting)
 
         End Function
 
@@ -75,7 +67,6 @@ Namespace Configuration.Providers
             Dim strXPath As String
             Dim dom As XmlDocument = Nothing
             Dim oNode As XmlNode = Nothing
-            Dim strStartScript As String = String.Empty
 
             dom = New XmlDocument
             ' With no resolver, loading does not fetch external resources such as DTDs.
@@ -120,7 +111,6 @@ Namespace Configuration.Providers
             Dim strXPath As String
             Dim dom As XmlDocument = Nothing
             Dim oNode As XmlNode = Nothing
-            Dim strStartScript As String = String.Empty
 
             'Saves buildAllSettingDataSet with given data
             dom = New XmlDocument

@@ -104,7 +104,6 @@ Namespace Configuration.Providers
             Dim strXPath As String
             Dim dom As XmlDocument = Nothing
             Dim oNode As XmlNode = Nothing
-            Dim strStartScript As String = String.Empty
 
             Try
                 dom = New XmlDocument
@@ -150,7 +149,6 @@ Namespace Configuration.Providers
             Dim strXPath As String
             Dim dom As XmlDocument = Nothing
             Dim oNode As XmlNode = Nothing
-            Dim strStartScript As String = String.Empty
 
             Try
                 'Saves buildAllSettingDataSet with given data
