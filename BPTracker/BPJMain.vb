@@ -16,9 +16,9 @@ Public Class BPJMain
 
     Public Sub BloodPressureStudyAverages()
 
-        Dim r As New BPJournalLib.cBPAverages
+        Dim BPAvgs As New BPJournalLib.cBPAverages
 
-        With r
+        With BPAvgs
 
             'Display the seven, thirty and ninety day averages
             lblSevenDays.Text = .SevenDayAvgSystolic(mUserId) & "/" & .SevenDayAvgDiastolic(mUserId)
@@ -39,7 +39,7 @@ Public Class BPJMain
 
         ' The colour is chosen from the label's own text, so the displayed category wording and
         ' the cases in BPStatusColor must stay in step.
-        lblBPStatus.Text = r.BPRiskCategory(mUserId)
+        lblBPStatus.Text = BPAvgs.BPRiskCategory(mUserId)
         BPStatusColor(lblBPStatus, lblBPStatus.Text)
 
 
@@ -52,13 +52,13 @@ Public Class BPJMain
     ''' </summary>
     Private Sub BPForeColor(ByVal Lbl As Label, ByVal BPAvg As Double)
 
-        Dim u As New BPJournalLib.cUserItems
+        Dim UserInfo As New BPJournalLib.cUserItems
         'Set forecolor of systolic reading as a function of average systolic reading
         'Low --> Blue 
         'Normal --> Green
         'Warning --> Orange
         'High --> Red
-        Select Case u.SystolicRiskCategory(BPAvg)
+        Select Case UserInfo.SystolicRiskCategory(BPAvg)
 
             Case "Normal"
                 Lbl.ForeColor = Color.Green
@@ -114,8 +114,8 @@ Public Class BPJMain
 
     Public Sub TimeOfDayAverages()
 
-        Dim j As New BPJournalLib.cBPAverages
-        With j
+        Dim BPAvgs As New BPJournalLib.cBPAverages
+        With BPAvgs
 
             'Display the all readings and time of day averages
             lblAllReadings.Text = .AllSystolicAvg(mUserId) & "/" & .AllDiastolicAvg(mUserId)
@@ -135,14 +135,14 @@ Public Class BPJMain
             lblEveningsPulse.Text = .EveningPulseAvg(mUserId)
 
         End With
-        j = Nothing
+        BPAvgs = Nothing
 
     End Sub
 
     Public Sub BloodPressureSpecificAverages()
 
-        Dim s As New BPJournalLib.cBPAverages
-        With s
+        Dim BPAvgs As New BPJournalLib.cBPAverages
+        With BPAvgs
             lblLeftArm.Text = .LeftArmSystolicAvg(mUserId) & "/" & .LeftArmDiastolicAvg(mUserId)
             BPForeColor(lblLeftArm, .LeftArmSystolicAvg(mUserId))
             lblLeftArmPulse.Text = .LeftArmPulseAvg(mUserId)
@@ -166,7 +166,7 @@ Public Class BPJMain
 
 
         End With
-        s = Nothing
+        BPAvgs = Nothing
 
     End Sub
 
@@ -313,11 +313,10 @@ Public Class BPJMain
 
     Public Sub TimeBasedGreeting(ByVal Name As String)
         'Add Greetings to Status bar
-        Dim s As Integer = Now.Hour
 
         ' The cases are checked in order, so "< 17" is only reached for hours 12 to 16. Hours 0-11
         ' give Morning, 12-16 Afternoon and 17-23 Evening.
-        Select Case s
+        Select Case Now.Hour
             Case Is < 12
                 tslUserName.Text = "Good Morning! " & Name
                 mTimeOfDay = "Morning"
@@ -350,19 +349,18 @@ Public Class BPJMain
 
     Private Sub LinkTargets_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkTargets.LinkClicked
 
-        Dim j As New BPTargets
+        Dim TargetsForm As New BPTargets
         ' Clearing first keeps only one hosted panel in the top pane. Panel1 of a new form
         ' instance is moved here, and that form itself is not shown.
         SplitContainer2.Panel1.Controls.Clear()
-        SplitContainer2.Panel1.Controls.Add(j.Panel1)
+        SplitContainer2.Panel1.Controls.Add(TargetsForm.Panel1)
         DisableControls()
-        j.txtSystolic.Focus()
+        TargetsForm.txtSystolic.Focus()
 
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
 
-        Dim j As New About
         About.ShowDialog()
 
     End Sub
@@ -406,11 +404,11 @@ Public Class BPJMain
 
     Private Sub CreateNewUserToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreateNewUserToolStripMenuItem.Click
 
-        Dim j As New BPNewUser
+        Dim NewUserForm As New BPNewUser
         SplitContainer2.Panel1.Controls.Clear()
-        SplitContainer2.Panel1.Controls.Add(j.Panel1)
+        SplitContainer2.Panel1.Controls.Add(NewUserForm.Panel1)
         DisableControls()
-        j.txtName.Focus()
+        NewUserForm.txtName.Focus()
 
     End Sub
 
@@ -475,8 +473,8 @@ Public Class BPJMain
 
     Private Sub CountryRegionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CountryRegionToolStripMenuItem.Click
 
-        Dim j As New CountryRegion
-        j.ShowDialog()
+        Dim CountryForm As New CountryRegion
+        CountryForm.ShowDialog()
 
     End Sub
 

@@ -62,7 +62,7 @@ Public Class BPNote
         End With
         BPChart.Legends.Add(Legend)
 
-        Call LoadCurrenMonthSeriesOne()
+        Call LoadCurrentMonthSeriesOne()
 
         Call LoadCurrentMonthSeriesTwo()
     End Sub
@@ -142,12 +142,11 @@ Public Class BPNote
         Try
             Dim myUser As New BPJournalLib.cUserItems
             Dim MyDate As New DateTime(MinYear, MinMonth, MinDay)
-            Dim Ciul As New System.Globalization.CultureInfo(myUser.GetCountryLang(BPJMain.mUserId))
+            Dim UserCulture As New System.Globalization.CultureInfo(myUser.GetCountryLang(BPJMain.mUserId))
 
             ' Formats the date in the user's culture, then parses the string back in that culture;
             ' a parse failure lands in the Catch below.
-            Dim LocalDate As DateTime = DateTime.Parse(MyDate.ToString("d", Ciul), Ciul)
-            Return LocalDate
+            Return DateTime.Parse(MyDate.ToString("d", UserCulture), UserCulture)
 
         Catch ex As Exception
             MessageBox.Show("Invalid date format. " & ex.Message, "Date Fomat Error!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -165,10 +164,9 @@ Public Class BPNote
             Dim myUser As New BPJournalLib.cUserItems
             Dim MyDate As New DateTime(CInt(MaxYear), CInt(MaxMonth), CInt(MaxDay))
 
-            Dim Ciul As New System.Globalization.CultureInfo(myUser.GetCountryLang(BPJMain.mUserId))
+            Dim UserCulture As New System.Globalization.CultureInfo(myUser.GetCountryLang(BPJMain.mUserId))
 
-            Dim LocalDate As DateTime = DateTime.Parse(MyDate.ToString("d", Ciul), Ciul)
-            Return LocalDate
+            Return DateTime.Parse(MyDate.ToString("d", UserCulture), UserCulture)
         Catch ex As Exception
             MessageBox.Show("Invalid date format. " & ex.Message, "Date Fomat Error!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return Nothing
@@ -188,7 +186,7 @@ Public Class BPNote
         Return flag
     End Function
     
-    Private Sub LoadCurrenMonthSeriesOne()
+    Private Sub LoadCurrentMonthSeriesOne()
         Dim myBP As New BPJournalLib.cBPAverages
         Dim MySeries As New System.Windows.Forms.DataVisualization.Charting.Series("SERIES")
 
@@ -204,8 +202,7 @@ Public Class BPNote
         End With
         BPChart.Series.Add(MySeries)
         For Each item In myBP.CurrentMonthDates
-            Dim xDate As New Date(item.Year, item.Month, item.Day)
-            Dim MyDate As Date = xDate
+            Dim MyDate As New Date(item.Year, item.Month, item.Day)
 
             MySeries.Points.AddXY(MyDate.ToOADate, item.Systolic)
         Next
@@ -227,8 +224,7 @@ Public Class BPNote
         End With
         BPChart.Series.Add(MySeries)
         For Each item In myBP.CurrentMonthDates
-            Dim xDate As New Date(item.Year, item.Month, item.Day)
-            Dim MyDate As Date = xDate
+            Dim MyDate As New Date(item.Year, item.Month, item.Day)
 
             MySeries.Points.AddXY(MyDate.ToOADate, item.Diastolic)
         Next
@@ -258,8 +254,7 @@ Public Class BPNote
 
         ' Time of day is dropped here, so several readings on one day share one X value.
         For Each item In myBP.GraphNonCurrentTrackerDates(BPJMain.mUserId, MinDate, MaxDate)
-            Dim xDate As New Date(item.Year, item.Month, item.Day)
-            Dim MyDate As Date = xDate
+            Dim MyDate As New Date(item.Year, item.Month, item.Day)
 
             MySeries.Points.AddXY(MyDate.ToOADate, item.Systolic)
         Next
@@ -288,8 +283,7 @@ Public Class BPNote
         MySeries.Points.Clear()
 
         For Each item In myBP.GraphNonCurrentTrackerDates(BPJMain.mUserId, MinDate, MaxDate)
-            Dim xDate As New Date(item.Year, item.Month, item.Day)
-            Dim MyDate As Date = xDate
+            Dim MyDate As New Date(item.Year, item.Month, item.Day)
 
             MySeries.Points.AddXY(MyDate.ToOADate, item.Diastolic)
         Next
@@ -336,11 +330,9 @@ Public Class BPNote
         ' exactly; a caption changed only in the designer matches no case and nothing is saved.
         Select Case btnSave.Text
             Case "Save Blood Pressure Reading"
-                Dim YesNo As Boolean
-                YesNo = mUser.SaveUserBPReading(BPJMain.mUserId)
                 ' On a failed save nothing is refreshed and the entered values stay in the
                 ' controls.
-                If YesNo = True Then
+                If mUser.SaveUserBPReading(BPJMain.mUserId) Then
 
                     BPReadings.LoadBPReadingsByCurMonth(Now.Month)
 
@@ -385,10 +377,8 @@ Public Class BPNote
         ' with Left checked.
         If rdLeft.Checked Then
             mUser.Arm = "Left"
-            mUser.Arm = "Left"
         End If
         If rdRight.Checked Then
-            mUser.Arm = "Right"
             mUser.Arm = "Right"
         End If
 

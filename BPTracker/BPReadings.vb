@@ -217,7 +217,6 @@ Public Class BPReadings
     ''' not to today. On day 10 of a 31-day month, -7 gives day 3 to day 31.
     ''' </summary>
     Private Sub LoadChartDatePoints(ByVal DaysAgo As Double)
-        Dim mBPNote As BPNote
         ' Round-tripping through the short date string in the current culture leaves the date at
         ' midnight today.
         Dim mCurDateDA As Date = CDate(Today.ToShortDateString)
@@ -231,8 +230,7 @@ Public Class BPReadings
         MaxTheYear = Year(Now)
         MaxMonth = Month(Now)
         numOfDays = DateTime.DaysInMonth(MaxTheYear, MaxMonth)
-        mBPNote = BPNote
-        mBPNote.LoadChartProp(MinTheYear, MinMonth, MinDay, MaxTheYear, MaxMonth, numOfDays)
+        BPNote.LoadChartProp(MinTheYear, MinMonth, MinDay, MaxTheYear, MaxMonth, numOfDays)
         Me.mBPReport.Id = BPJMain.mUserId
         Me.MinYr = MinTheYear
         Me.MinMth = MinMonth
@@ -243,7 +241,6 @@ Public Class BPReadings
     End Sub
 
     Private Sub LoadChartDatePointsMonths(ByVal MonthsAgo As Integer)
-        Dim mBPNote As BPNote
         Dim mCurDateDA As Date = CDate(Today.ToShortDateString)
         ' AddMonths clamps the day, so on the 31st, -3 into a 30-day month starts on the 30th.
         mCurDateDA = mCurDateDA.AddMonths(MonthsAgo)
@@ -256,8 +253,7 @@ Public Class BPReadings
         MaxTheYear = Year(Now)
         MaxMonth = Month(Now)
         numOfDays = DateTime.DaysInMonth(MaxTheYear, MaxMonth)
-        mBPNote = BPNote
-        mBPNote.LoadChartProp(MinTheYear, MinMonth, MinDay, MaxTheYear, MaxMonth, numOfDays)
+        BPNote.LoadChartProp(MinTheYear, MinMonth, MinDay, MaxTheYear, MaxMonth, numOfDays)
         Me.mBPReport.Id = BPJMain.mUserId
         Me.MinYr = MinTheYear
         Me.MinMth = MinMonth

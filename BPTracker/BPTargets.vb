@@ -69,12 +69,11 @@ Public Class BPTargets
     ''' Returns NewUserId for the panel of a new user, and BPJMain.mUserId otherwise.
     ''' </summary>
     Private Function FetchId() As Integer
-        Dim S As Boolean = 1
         Dim Id As Integer = 0
         Select Case IsNewUser
-            Case 0
+            Case False
                 Id = BPJMain.mUserId
-            Case S
+            Case True
                 Id = NewUserId
         End Select
         Return Id

@@ -80,20 +80,20 @@ Public Class ChangeUser
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
-        Dim uSets As New cUserItems
+        Dim userInfo As New cUserItems
 
         ' A mismatch opens the country dialog instead of loading the person. OK must be pressed
         ' again afterwards.
-        If Not lstUsers.SelectedItem = Nothing AndAlso System.Threading.Thread.CurrentThread.CurrentCulture.Name <> uSets.GetCountryLang(Me.UserId) Then
+        If Not lstUsers.SelectedItem = Nothing AndAlso System.Threading.Thread.CurrentThread.CurrentCulture.Name <> userInfo.GetCountryLang(Me.UserId) Then
             Dim oCountry As New CountryRegion
 
-            Dim crrShortCountry As String = System.Threading.Thread.CurrentThread.CurrentCulture.EnglishName
+            Dim cultureName As String = System.Threading.Thread.CurrentThread.CurrentCulture.EnglishName
             ' Keeps the part from the opening parenthesis, e.g. "English (United States)" gives
             ' "(United States)".
-            Dim crrLongCountry As String = crrShortCountry.Substring(crrShortCountry.IndexOf("("))
+            Dim countryName As String = cultureName.Substring(cultureName.IndexOf("("))
 
-            MessageBox.Show("Country: " & crrLongCountry & " is your current system's format . Select " & _
-                            crrLongCountry & " as your country or region.", "Country Message!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Country: " & countryName & " is your current system's format . Select " & _
+                            countryName & " as your country or region.", "Country Message!", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             oCountry.UserId = Me.UserId
             oCountry.ShowDialog()
