@@ -1013,10 +1013,10 @@ Public Class cBPAverages
             ' Parsing in the current culture and taking parts from the Date, rather than splitting
             ' the text as CurrentMonthDates does, gives correct rows for any stored order that
             ' culture can parse.
-            Dim sDate As Date = Convert.ToDateTime(ev.<Date>.Value)
-            objBPA.Month = sDate.Month
-            objBPA.Day = sDate.Day
-            objBPA.Year = sDate.Year
+            Dim dDate As Date = Convert.ToDateTime(ev.<Date>.Value)
+            objBPA.Month = dDate.Month
+            objBPA.Day = dDate.Day
+            objBPA.Year = dDate.Year
             objBPA.Systolic = CInt(ev.<Systolic>.Value)
             objBPA.Diastolic = CInt(ev.<Diastolic>.Value)
             dates.Add(objBPA)
