@@ -219,14 +219,14 @@ Public Class BPReadings
     Private Sub LoadChartDatePoints(ByVal DaysAgo As Double)
         ' Round-tripping through the short date string in the current culture leaves the date at
         ' midnight today.
-        Dim mCurDateDA As Date = CDate(Today.ToShortDateString)
-        mCurDateDA = mCurDateDA.AddDays(DaysAgo)
+        Dim StartDate As Date = CDate(Today.ToShortDateString)
+        StartDate = StartDate.AddDays(DaysAgo)
         Dim numOfDays As Integer
         Dim MaxTheYear As Integer
-        Dim MinTheYear As Integer = Year(mCurDateDA)
+        Dim MinTheYear As Integer = Year(StartDate)
         Dim MaxMonth As Integer
-        Dim MinMonth As Integer = Month(mCurDateDA)
-        Dim MinDay As Integer = mCurDateDA.Day
+        Dim MinMonth As Integer = Month(StartDate)
+        Dim MinDay As Integer = StartDate.Day
         MaxTheYear = Year(Now)
         MaxMonth = Month(Now)
         numOfDays = DateTime.DaysInMonth(MaxTheYear, MaxMonth)
@@ -241,15 +241,15 @@ Public Class BPReadings
     End Sub
 
     Private Sub LoadChartDatePointsMonths(ByVal MonthsAgo As Integer)
-        Dim mCurDateDA As Date = CDate(Today.ToShortDateString)
+        Dim StartDate As Date = CDate(Today.ToShortDateString)
         ' AddMonths clamps the day, so on the 31st, -3 into a 30-day month starts on the 30th.
-        mCurDateDA = mCurDateDA.AddMonths(MonthsAgo)
+        StartDate = StartDate.AddMonths(MonthsAgo)
         Dim numOfDays As Integer
         Dim MaxTheYear As Integer
-        Dim MinTheYear As Integer = Year(mCurDateDA)
+        Dim MinTheYear As Integer = Year(StartDate)
         Dim MaxMonth As Integer
-        Dim MinMonth As Integer = Month(mCurDateDA)
-        Dim MinDay As Integer = mCurDateDA.Day
+        Dim MinMonth As Integer = Month(StartDate)
+        Dim MinDay As Integer = StartDate.Day
         MaxTheYear = Year(Now)
         MaxMonth = Month(Now)
         numOfDays = DateTime.DaysInMonth(MaxTheYear, MaxMonth)

@@ -87,10 +87,10 @@ Public Class ChangeUser
         If Not lstUsers.SelectedItem = Nothing AndAlso System.Threading.Thread.CurrentThread.CurrentCulture.Name <> userInfo.GetCountryLang(Me.UserId) Then
             Dim oCountry As New CountryRegion
 
-            Dim cultureName As String = System.Threading.Thread.CurrentThread.CurrentCulture.EnglishName
+            Dim cultureEnglishName As String = System.Threading.Thread.CurrentThread.CurrentCulture.EnglishName
             ' Keeps the part from the opening parenthesis, e.g. "English (United States)" gives
             ' "(United States)".
-            Dim countryName As String = cultureName.Substring(cultureName.IndexOf("("))
+            Dim countryName As String = cultureEnglishName.Substring(cultureEnglishName.IndexOf("("))
 
             MessageBox.Show("Country: " & countryName & " is your current system's format . Select " & _
                             countryName & " as your country or region.", "Country Message!", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -31,10 +31,10 @@ Public Class SearchDates
     ''' </summary>
     Private Function IsYearsValid() As Boolean
         ''StartYear
-        Dim sy As Integer = Year(dtpStartDate.Value)
-        Dim ey As Integer = Year(dtpEndDate.Value)
+        Dim startYear As Integer = Year(dtpStartDate.Value)
+        Dim endYear As Integer = Year(dtpEndDate.Value)
         ''Find the number of years between start year and end year
-        Dim diff As Integer = ey - sy
+        Dim diff As Integer = endYear - startYear
         ''Don't allow more than 3 years to show for tracking
         If diff > 3 Then
             MessageBox.Show("Dates cannot be more than three years apart. Choose dates of three years or less.", "Date Message...", MessageBoxButtons.OK, MessageBoxIcon.Warning)
